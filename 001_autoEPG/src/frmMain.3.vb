@@ -582,6 +582,8 @@ dalje:
 
 
     Private Sub dropXML_DragDrop1(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles dropXML.DragDrop
+        ' The dropped folder becomes the portable folder that ResetA takes the files from.
+        My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\autoEPG\", "USBpath", e.Data.GetData(DataFormats.FileDrop).GetValue(0).ToString)
         ResetA()
     End Sub
 

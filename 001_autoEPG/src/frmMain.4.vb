@@ -32,7 +32,7 @@ Partial Public Class frmMain
 #Region "Tray"
 
 
-    Private Sub ToolStripMenuItem22_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem22_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem22.Click
 
         ' End stops the whole application immediately, even if other forms remain open or Close
         ' was cancelled.
@@ -40,7 +40,7 @@ Partial Public Class frmMain
         End
     End Sub
 
-    Private Sub ToolStripMenuItem21_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem21_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem21.Click
         Show_hide()
     End Sub
 
@@ -69,7 +69,7 @@ Partial Public Class frmMain
     ''' registry flags and the three CheckBoxItems so they agree. The flags are miniGUI/noGUI: full
     ''' is 0/0, mini is 1/0, none is 0/1.
     ''' </summary>
-    Private Sub ToolStripMenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem3.Click
         ToolStripMenuItem3.CheckState = CheckState.Checked
         ToolStripMenuItem4.CheckState = CheckState.Unchecked
         ToolStripMenuItem5.CheckState = CheckState.Unchecked
@@ -83,7 +83,7 @@ Partial Public Class frmMain
         CheckBoxItem19.Checked = False
     End Sub
 
-    Private Sub ToolStripMenuItem4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem4.Click
 
         ToolStripMenuItem3.CheckState = CheckState.Unchecked
         ToolStripMenuItem4.CheckState = CheckState.Checked
@@ -98,7 +98,7 @@ Partial Public Class frmMain
         CheckBoxItem19.Checked = False
     End Sub
 
-    Private Sub ToolStripMenuItem5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem5.Click
         ToolStripMenuItem3.CheckState = CheckState.Unchecked
         ToolStripMenuItem4.CheckState = CheckState.Unchecked
         ToolStripMenuItem5.CheckState = CheckState.Checked
@@ -116,7 +116,7 @@ Partial Public Class frmMain
     ''' This reads the state from before the click and flips both items itself. Afterwards, item 7
     ''' checked goes with USBmode "1" and item 6 checked with "0".
     ''' </summary>
-    Private Sub ToolStripMenuItem6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem6.Click
         If ToolStripMenuItem6.CheckState = CheckState.Checked Then
             My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\autoEPG\", "USBmode", "1")
             ToolStripMenuItem6.CheckState = CheckState.Unchecked : ToolStripMenuItem7.CheckState = CheckState.Checked
@@ -130,7 +130,7 @@ Partial Public Class frmMain
     ''' This mirrors the item 6 handler, so the two items and USBmode stay consistent whichever one
     ''' is clicked.
     ''' </summary>
-    Private Sub ToolStripMenuItem7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem7.Click
         If ToolStripMenuItem7.CheckState = CheckState.Checked Then
             My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\autoEPG\", "USBmode", "0")
             ToolStripMenuItem7.CheckState = CheckState.Unchecked : ToolStripMenuItem6.CheckState = CheckState.Checked
@@ -140,7 +140,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub ToolStripComboBox3_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripComboBox3_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripComboBox3.SelectedIndexChanged
         ' Only index 1 selects the grabber. Every other index, including -1 for no selection,
         ' selects the injector.
         If ToolStripComboBox3.SelectedIndex = 1 Then
@@ -156,14 +156,14 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub ToolStripComboBox4_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripComboBox4_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripComboBox4.SelectedIndexChanged
         ' This stores the displayed text, not the index.
         My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\autoEPG\", "Pmode", ToolStripComboBox4.Text)
 
     End Sub
 
 
-    Private Sub ToolStripMenuItem35_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem35_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem35.Click
 
         FS.Show()
         Me.Hide()
@@ -173,20 +173,20 @@ Partial Public Class frmMain
 
 #Region "ContextMenu"
 
-    Private Sub ToolStripMenuItem17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem17.Click
         Grabb_all()
     End Sub
 
-    Private Sub ToolStripMenuItem18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem18.Click
         Process_all()
     End Sub
 
-    Private Sub ToolStripMenuItem19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem19.Click
         Inject_em()
 
     End Sub
 
-    Private Sub ToolStripMenuItem16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem16.Click
 
 
         ' A missing value returns "nothing", which shows HDD mode.
@@ -208,14 +208,21 @@ Partial Public Class frmMain
 
 #End Region
 
-    Private Sub prioSlider_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
-
+    ''' <summary>The slider sets the priority of the grabbers' output threads; LabelItem29 names it.</summary>
+    Private Sub prioSlider_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles prioSlider.ValueChanged
+        Select Case prioSlider.Value
+            Case 1 : Prio = ThreadPriority.Lowest : LabelItem29.Text = "Lowest"
+            Case 2 : Prio = ThreadPriority.BelowNormal : LabelItem29.Text = "Below normal"
+            Case 3 : Prio = ThreadPriority.Normal : LabelItem29.Text = "Normal"
+            Case 4 : Prio = ThreadPriority.AboveNormal : LabelItem29.Text = "Above normal"
+            Case 5 : Prio = ThreadPriority.Highest : LabelItem29.Text = "Highest"
+        End Select
     End Sub
     Private Sub iKona_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles iKona.DoubleClick
         Show_hide()
     End Sub
 
-    Private Sub PictureBox4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click
         Process.Start("http://social.example/epgfeed")
     End Sub
 
@@ -252,7 +259,7 @@ Partial Public Class frmMain
 
 
 
-    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
 
 
         Dim proc = New Process()

@@ -95,6 +95,7 @@ Partial Public Class frmMain
             Button2.Visible = False
             Label12.Visible = True
             Label13.Visible = False
+            m_Registered = True
 
         Else
             RibbonTabItem5.Select()

@@ -65,4 +65,54 @@ Partial Class frmMain
     Friend WithEvents ButtonItem8 As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents ItemContainer6 As DevComponents.DotNetBar.ItemContainer
     Friend WithEvents ButtonItem9 As DevComponents.DotNetBar.ButtonItem
+    Private components As System.ComponentModel.IContainer
+    Friend WithEvents Button3 As System.Windows.Forms.Button
+    Friend WithEvents CPU_1 As DevComponents.DotNetBar.CheckBoxItem
+    Friend WithEvents CPU_2 As DevComponents.DotNetBar.CheckBoxItem
+    Friend WithEvents CPU_3 As DevComponents.DotNetBar.CheckBoxItem
+    Friend WithEvents CPU_4 As DevComponents.DotNetBar.CheckBoxItem
+    Friend WithEvents CPU_5 As DevComponents.DotNetBar.CheckBoxItem
+    Friend WithEvents CPU_6 As DevComponents.DotNetBar.CheckBoxItem
+    Friend WithEvents ControlContainerItem3 As DevComponents.DotNetBar.ControlContainerItem
+    Friend WithEvents ItemContainer42 As DevComponents.DotNetBar.ItemContainer
+    Friend WithEvents ItemContainer62 As DevComponents.DotNetBar.ItemContainer
+    Friend WithEvents ItemContainer63 As DevComponents.DotNetBar.ItemContainer
+    Friend WithEvents ItemContainer64 As DevComponents.DotNetBar.ItemContainer
+    Friend WithEvents ItemContainer65 As DevComponents.DotNetBar.ItemContainer
+    Friend WithEvents ItemContainer66 As DevComponents.DotNetBar.ItemContainer
+    Friend WithEvents ItemContainer67 As DevComponents.DotNetBar.ItemContainer
+    Friend WithEvents ItemContainer68 As DevComponents.DotNetBar.ItemContainer
+    Friend WithEvents ItemContainer69 As DevComponents.DotNetBar.ItemContainer
+    Friend WithEvents ItemContainer70 As DevComponents.DotNetBar.ItemContainer
+    Friend WithEvents LabelItem28 As DevComponents.DotNetBar.LabelItem
+    Friend WithEvents LabelItem29 As DevComponents.DotNetBar.LabelItem
+    Friend WithEvents LabelItem30 As DevComponents.DotNetBar.LabelItem
+    Friend WithEvents LabelItem31 As DevComponents.DotNetBar.LabelItem
+    Friend WithEvents LabelItem32 As DevComponents.DotNetBar.LabelItem
+    Friend WithEvents PictureBox3 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox4 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox5 As System.Windows.Forms.PictureBox
+    Friend WithEvents ToolStripMenuItem14 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem16 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem17 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem18 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem19 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem22 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem23 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem24 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem25 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem26 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem27 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem28 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem29 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem30 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem31 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem32 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem33 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem34 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem35 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents prioSlider As DevComponents.DotNetBar.SliderItem
 End Class

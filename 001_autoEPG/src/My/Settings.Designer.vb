@@ -53,6 +53,15 @@ Namespace My
                 Return CType(Me("ChannelsConnectionString"),String)
             End Get
         End Property
+
+        '''<summary>The online translation service that Process_all asks.</summary>
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://localhost:8088/translate")>  _
+        Public ReadOnly Property TranslateService() As String
+            Get
+                Return CType(Me("TranslateService"),String)
+            End Get
+        End Property
     End Class
 End Namespace
 

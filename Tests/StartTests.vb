@@ -1,0 +1,47 @@
+Imports Xunit
+
+<Collection("ui")>
+Public Class StartTests
+    Public Sub New()
+        Harness.Clean()
+    End Sub
+
+    ''' <summary>An unregistered start shows the About tab alone and keeps the grabbers blocked.</summary>
+    <Fact>
+    Public Sub UnregisteredStartKeepsTheOtherTabsAndTheGrabbersBlocked()
+        Harness.RegisterStub()
+        Harness.SetValue("grabb", "1", "KaZeR")
+        Dim form = Harness.Start()
+        Harness.Ui(Sub()
+                       Dim about = form.Get(Of DevComponents.DotNetBar.RibbonTabItem)("RibbonTabItem5")
+                       Assert.True(about.Checked)
+                       Assert.False(form.Get(Of DevComponents.DotNetBar.RibbonTabItem)("ribbonTabItem1").Enabled)
+                       Assert.False(form.Get(Of DevComponents.DotNetBar.RibbonTabItem)("RibbonTabItem4").Enabled)
+                       Assert.True(form.Get(Of Label)("Label13").Visible)
+                       form.Call("GrabbEm")
+                       form.Call("Grabb_all")
+                   End Sub)
+        Assert.Empty(Directory.GetFiles(Path.Combine(Harness.Dir, "RAW")))
+        Assert.Equal("1", Harness.GetValue("state"))
+    End Sub
+
+    ''' <summary>A made-up code is stored by "register" and refused at the next start; a clean close lets the program start again.</summary>
+    <Fact>
+    Public Sub MadeUpCodeIsStoredAndRefusedAtTheNextStart()
+        Dim form = Harness.Start()
+        Harness.Ui(Sub()
+                       form.Get(Of TextBox)("TextBox13").Text = "user@example.org"
+                       form.Get(Of TextBox)("TextBox14").Text = "1234-ABCD"
+                       form.Call("Button2_Click", form, EventArgs.Empty)
+                       form.Close()
+                   End Sub)
+        Assert.Equal("1234-ABCD", Harness.GetValue("reg_code"))
+        Assert.Equal("0", Harness.GetValue("state"))
+        form = Harness.Start()
+        Harness.Ui(Sub()
+                       Assert.True(form.Get(Of Label)("Label13").Visible)
+                       Assert.False(form.Get(Of TextBox)("TextBox13").Enabled)
+                       Assert.False(form.Get(Of DevComponents.DotNetBar.RibbonTabItem)("ribbonTabItem1").Enabled)
+                   End Sub)
+    End Sub
+End Class
