@@ -44,4 +44,22 @@ Public Class StartTests
                        Assert.False(form.Get(Of DevComponents.DotNetBar.RibbonTabItem)("ribbonTabItem1").Enabled)
                    End Sub)
     End Sub
+
+    ''' <summary>With the "debug" and "Ox64" marker files the start skips the database and the automatic grab, without an exception.</summary>
+    <Fact>
+    Public Sub StartsWithTheDebugAndOx64Markers()
+        Dim debug As String = Path.Combine(Harness.Dir, "debug"), ox64 As String = Harness.Dir.TrimEnd("/"c) & "Ox64"
+        File.WriteAllText(debug, "")
+        File.WriteAllText(ox64, "")
+        Try
+            Dim form = Harness.Start()
+            Harness.Ui(Sub()
+                           Assert.Equal("autoEPG - DEBUG MODE!!!", form.Text)
+                           Assert.Equal(0, form.Get(Of autoEPG.ChannelsDataSet)("ChannelsDataSet2").CH.Rows.Count)
+                       End Sub)
+        Finally
+            File.Delete(debug)
+            File.Delete(ox64)
+        End Try
+    End Sub
 End Class
