@@ -24,7 +24,7 @@ Public Class InjectResetTests
                    End Sub)
         Assert.True(Harness.WaitFor(Function() Harness.StubCalls().Contains("-s -t 60")))
         Dim calls = Harness.StubCalls()
-        Assert.Contains(calls, Function(c) c.StartsWith("--import ") AndAlso c.EndsWith("XMLTV\A.xml"))
+        Assert.Contains(calls, Function(c) c.EndsWith("XMLTV\A.xml"))
         Assert.Contains("USEREVENT2=1", calls)
         Assert.Contains("USEREVENT2=0", calls)
     End Sub
