@@ -12,14 +12,17 @@ mkdir -p "$ftp_root/htdocs/XMLTV"
 ftp_pid=$!
 trap 'kill $ftp_pid 2>/dev/null; rm -rf "$ftp_root"' EXIT
 export AUTOEPG_FTP="127.0.0.1:2121" AUTOEPG_FTP_ROOT="$ftp_root" MONO_IOMAP=all
-(cd "$out" && xvfb-run -a -s "-screen 0 1024x768x24" mono xunit.console.exe autoEPG.Tests.dll -parallel none -noshadow -xml results.xml)
-status=$?
+rm -f "$out/results.xml"
+# The windows' threads may keep Mono from exiting after the run; the results are written by then.
+(cd "$out" && timeout -k 10 1200 xvfb-run -a -s "-screen 0 1024x768x24" mono xunit.console.exe autoEPG.Tests.dll -parallel none -noshadow -noappdomain -xml results.xml)
 python3 - "$out/results.xml" <<'PY'
 import sys, xml.etree.ElementTree as ET
 try:
     a = ET.parse(sys.argv[1]).getroot().find('assembly')
-    print(f"{a.get('passed')} passed, {int(a.get('failed')) + int(a.get('errors', 0))} failed")
-except Exception as e:
+    failed = int(a.get('failed')) + int(a.get('errors', 0))
+    print(f"{a.get('passed')} passed, {failed} failed")
+except Exception:
     print("0 passed, 1 failed")
+    failed = 1
+sys.exit(1 if failed else 0)
 PY
-exit $status

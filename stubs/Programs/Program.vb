@@ -18,7 +18,7 @@ Namespace HostStub
         Private ReadOnly Here As String = AppDomain.CurrentDomain.BaseDirectory
 
         Function Main(ByVal args As String()) As Integer
-            File.AppendAllText(Path.Combine(Here, "calls.log"), String.Join(" ", args) & Environment.NewLine)
+            Record(String.Join(" ", args))
             If args.Contains("--serve") Then
                 Serve(Arg(args, "--serve"))
             ElseIf args.Contains("--register") Then
@@ -30,6 +30,20 @@ Namespace HostStub
             End If
             Return 0
         End Function
+
+        ''' <summary>Appends the line to calls.log, waiting while another call of this program holds the file.</summary>
+        Private Sub Record(ByVal line As String)
+            For attempt As Integer = 1 To 100
+                Try
+                    Using log As New FileStream(Path.Combine(Here, "calls.log"), FileMode.Append, FileAccess.Write, FileShare.None), writer As New StreamWriter(log)
+                        writer.WriteLine(line)
+                    End Using
+                    Return
+                Catch ex As IOException
+                    Threading.Thread.Sleep(20)
+                End Try
+            Next
+        End Sub
 
         Private Function Arg(ByVal args As String(), ByVal name As String) As String
             Dim i As Integer = Array.IndexOf(args, name)
