@@ -124,15 +124,15 @@ Public Class Harness
     Public Shared ReadOnly Property HostStub As String = IO.Path.GetFullPath(IO.Path.Combine(Dir, "..", "..", "..", "..", "stubs", "Programs", "bin", "Debug", "net48", "hoststub.exe"))
 
     Public Shared Function StubCalls() As String()
-        Dim log As String = IO.Path.Combine(IO.Path.GetDirectoryName(HostStub), "calls.log")
-        Return If(File.Exists(log), File.ReadAllLines(log), New String() {})
+        Dim folder As String = IO.Path.Combine(IO.Path.GetDirectoryName(HostStub), "calls")
+        Return If(Directory.Exists(folder), Directory.GetFiles(folder).OrderBy(Function(f) f).Select(Function(f) File.ReadAllText(f)).ToArray(), New String() {})
     End Function
 
     ''' <summary>Points the program's App Paths and Run entries at the stand-in, as the README's start does.</summary>
     Public Shared Sub RegisterStub()
         Dim p As Process = Process.Start(New ProcessStartInfo("mono", """" & HostStub & """ --register") With {.UseShellExecute = False})
         p.WaitForExit()
-        File.Delete(IO.Path.Combine(IO.Path.GetDirectoryName(HostStub), "calls.log"))
+        If Directory.Exists(IO.Path.Combine(IO.Path.GetDirectoryName(HostStub), "calls")) Then Directory.Delete(IO.Path.Combine(IO.Path.GetDirectoryName(HostStub), "calls"), True)
     End Sub
 
     ''' <summary>A small XMLTV file with two channels over two days.</summary>

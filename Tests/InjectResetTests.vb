@@ -22,11 +22,13 @@ Public Class InjectResetTests
                        form.Call("ButtonItem7_Click", form, EventArgs.Empty)
                        Assert.Equal(1, form.Get(Of ProgressBarItem)("postoprog").Value)
                    End Sub)
-        Assert.True(Harness.WaitFor(Function() Harness.StubCalls().Contains("-s -t 60")))
+        ' The LEDs driver and the power action are started without waiting for them, so their records may come late.
+        Harness.WaitFor(Function() {"USEREVENT2=1", "USEREVENT2=0", "-s -t 60"}.All(Function(c) Harness.StubCalls().Contains(c)))
         Dim calls = Harness.StubCalls()
         Assert.Contains(calls, Function(c) c.EndsWith("XMLTV\A.xml"))
         Assert.Contains("USEREVENT2=1", calls)
         Assert.Contains("USEREVENT2=0", calls)
+        Assert.Contains("-s -t 60", calls)
     End Sub
 
     ''' <summary>Reset One deletes the selected file; Reset all deletes the rest; a folder dropped in portable mode is taken in.</summary>

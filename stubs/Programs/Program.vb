@@ -7,7 +7,7 @@
 '   --register    points autoEPG's registry entries (App Paths, the LEDs driver, DigiGuide) at
 '        this program;
 '   anything else (injectors, LEDs driver, power actions, processors): the call is recorded.
-' Every call is recorded in calls.log beside this program.
+' Every call is recorded, one file a call, in the folder "calls" beside this program.
 Imports System.IO
 Imports System.Net
 Imports System.Text
@@ -31,18 +31,11 @@ Namespace HostStub
             Return 0
         End Function
 
-        ''' <summary>Appends the line to calls.log, waiting while another call of this program holds the file.</summary>
+        ''' <summary>Keeps the call in a file of its own in the calls folder, so that calls running at once don't mix.</summary>
         Private Sub Record(ByVal line As String)
-            For attempt As Integer = 1 To 100
-                Try
-                    Using log As New FileStream(Path.Combine(Here, "calls.log"), FileMode.Append, FileAccess.Write, FileShare.None), writer As New StreamWriter(log)
-                        writer.WriteLine(line)
-                    End Using
-                    Return
-                Catch ex As IOException
-                    Threading.Thread.Sleep(20)
-                End Try
-            Next
+            Dim folder As String = Path.Combine(Here, "calls")
+            Directory.CreateDirectory(folder)
+            File.WriteAllText(Path.Combine(folder, DateTime.UtcNow.Ticks.ToString("D20") & "-" & Process.GetCurrentProcess().Id & ".txt"), line)
         End Sub
 
         Private Function Arg(ByVal args As String(), ByVal name As String) As String
