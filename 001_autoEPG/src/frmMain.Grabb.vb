@@ -33,10 +33,14 @@ Partial Public Class frmMain
 
 #Region "XMLTV configuration"
 
+    ''' <summary>The confFile value of the selected XMLTV source.</summary>
+    Private Function ConfName() As String
+        Return My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\autoEPG\" & lista.SelectedItem, "confFile", Nothing)
+    End Function
+
     ''' <summary>The conf file of the selected XMLTV source, as XMLTVoption1_2 names it.</summary>
     Private Function ConfFileName() As String
-        Dim confile As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\autoEPG\" & lista.SelectedItem, "confFile", Nothing)
-        Return Application.StartupPath & "\conf\XMLTV" & confile & ".conf"
+        Return Application.StartupPath & "\conf\XMLTV" & ConfName() & ".conf"
     End Function
 
     ''' <summary>
@@ -55,7 +59,7 @@ Partial Public Class frmMain
             End If
         Next
         ' The stored time shift is the index of ComboBoxItem2; an empty value is index 3, no shift.
-        Dim shift As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\autoEPG\timeShift", "XMLTV" & My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\autoEPG\" & lista.SelectedItem, "confFile", Nothing), Nothing)
+        Dim shift As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\autoEPG\timeShift", "XMLTV" & ConfName(), Nothing)
         ComboBoxItem2.SelectedIndex = If(Len(shift) > 0, CInt(shift), 3)
     End Sub
 
@@ -69,8 +73,7 @@ Partial Public Class frmMain
             lines.Add(If(config.GetItemChecked(i), selected, unselected) & config.Items(i).ToString)
         Next
         File.WriteAllLines(ConfFileName(), lines)
-        Dim confile As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\autoEPG\" & lista.SelectedItem, "confFile", Nothing)
-        My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\autoEPG\timeShift", "XMLTV" & confile, If(ComboBoxItem2.SelectedIndex = 3, "", ComboBoxItem2.SelectedIndex.ToString))
+        My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\autoEPG\timeShift", "XMLTV" & ConfName(), If(ComboBoxItem2.SelectedIndex = 3, "", ComboBoxItem2.SelectedIndex.ToString))
     End Sub
 
     ' Option 1 grabbers keep "channel=<id>" for a ticked channel and "channel!<id>" for the others.
@@ -162,11 +165,14 @@ Partial Public Class frmMain
         arguments &= " --output """ & Application.StartupPath & "\RAW\" & name & ".xml"" --days " & days
         AddText("grabbing " & source & " started at: " & CStr(TimeOfDay))
         RunGrabber(program, arguments)
-        If File.Exists(Application.StartupPath & "\RAW\" & name & ".xml") AndAlso Not XMLfiles.Items.Contains(name) Then
-            XMLfiles.Items.Add(name, CheckState.Unchecked)
-            ListBox1.Items.Add(name)
-            ComboBoxItem4.Items.Add(name)
-        End If
+        If File.Exists(Application.StartupPath & "\RAW\" & name & ".xml") AndAlso Not XMLfiles.Items.Contains(name) Then ListGuideFile(name)
+    End Sub
+
+    ''' <summary>Lists a grabbed file where frmMain_Load lists them: XMLfiles (unticked), ListBox1 and ComboBoxItem4.</summary>
+    Private Sub ListGuideFile(ByVal name As String)
+        XMLfiles.Items.Add(name, CheckState.Unchecked)
+        ListBox1.Items.Add(name)
+        ComboBoxItem4.Items.Add(name)
     End Sub
 
     ''' <summary>

@@ -67,10 +67,7 @@ Partial Public Class frmMain
     ''' <summary>Loads XMLTV\name.xml, lets edit change it and saves it; a step of its own unless counted by the caller.</summary>
     Private Sub EditGuide(ByVal name As String, ByVal edit As Action(Of XmlDocument), Optional ByVal ownStep As Boolean = True)
         If File.Exists(XmltvFile(name)) Then
-            Dim doc As New XmlDocument()
-            Using reader As XmlReader = XmlReader.Create(XmltvFile(name), New XmlReaderSettings With {.DtdProcessing = DtdProcessing.Ignore})
-                doc.Load(reader)
-            End Using
+            Dim doc As XmlDocument = LoadGuide(XmltvFile(name))
             edit(doc)
             doc.Save(XmltvFile(name))
         End If
@@ -85,11 +82,18 @@ Partial Public Class frmMain
         TextBox3.Text = language
         TextBox11.Text = nodes.Count.ToString
         TextBox10.Text = "0"
+        Dim known As New Dictionary(Of String, String)
+        If File.Exists(BaseFile(language)) Then
+            For Each line As String In File.ReadAllLines(BaseFile(language))
+                Dim pair As String() = line.Split(ControlChars.Tab)
+                If pair.Length = 2 Then known(pair(0)) = pair(1)
+            Next
+        End If
         For i As Integer = 0 To nodes.Count - 1
             Dim node As XmlElement = DirectCast(nodes(i), XmlElement)
             TextBox2.Text = node.GetAttribute("lang")
             TextBox4.Text = node.InnerText
-            node.InnerText = Translate(node.InnerText, language)
+            node.InnerText = Translate(node.InnerText, language, known)
             TextBox5.Text = node.InnerText
             LB1.Items.Add(TextBox4.Text & " > " & TextBox5.Text)
             TextBox7.Text = (i + 1).ToString
@@ -102,16 +106,10 @@ Partial Public Class frmMain
 
     ''' <summary>
     ''' With local translation the offline base answers first; with online translation the
-    ''' service answers the rest, and each answer goes into the base. Text neither knows stays.
+    ''' service answers the rest, and each answer goes into the base, and into known, the base as
+    ''' TranslateAll read it. Text neither knows stays.
     ''' </summary>
-    Private Function Translate(ByVal text As String, ByVal language As String) As String
-        Dim known As New Dictionary(Of String, String)
-        If File.Exists(BaseFile(language)) Then
-            For Each line As String In File.ReadAllLines(BaseFile(language))
-                Dim pair As String() = line.Split(ControlChars.Tab)
-                If pair.Length = 2 Then known(pair(0)) = pair(1)
-            Next
-        End If
+    Private Function Translate(ByVal text As String, ByVal language As String, ByVal known As Dictionary(Of String, String)) As String
         If Setting("offLine") AndAlso known.ContainsKey(text) Then
             TextBox9.Text = known(text)
             TextBox10.Text = (Val(TextBox10.Text) + 1).ToString
@@ -123,6 +121,7 @@ Partial Public Class frmMain
             translated = client.DownloadString(My.Settings.TranslateService & "?to=" & Uri.EscapeDataString(language) & "&text=" & Uri.EscapeDataString(text))
         End Using
         File.AppendAllText(BaseFile(language), text.Replace(ControlChars.Tab, " ") & ControlChars.Tab & translated.Replace(ControlChars.Tab, " ") & vbNewLine)
+        known(text.Replace(ControlChars.Tab, " ")) = translated.Replace(ControlChars.Tab, " ")
         Return translated
     End Function
 
@@ -253,10 +252,7 @@ Partial Public Class frmMain
         If Setting("USBmode") Then
             PortableMode(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\autoEPG\", "USBpath", Nothing), Application.StartupPath & "\RAW\")
             For Each f As String In Directory.GetFiles(Application.StartupPath & "\RAW\", "*.xml")
-                Dim name As String = Path.GetFileNameWithoutExtension(f)
-                XMLfiles.Items.Add(name, CheckState.Unchecked)
-                ListBox1.Items.Add(name)
-                ComboBoxItem4.Items.Add(name)
+                ListGuideFile(Path.GetFileNameWithoutExtension(f))
             Next
         End If
     End Sub
