@@ -37,6 +37,40 @@ Public Class AutoMxfTests
         End Try
     End Sub
 
+    ''' <summary>A programme without stop ends where its channel's next one starts; the channel's last one without stop is left out.</summary>
+    <Fact>
+    Public Sub ProgrammeWithoutStopEndsAtTheNextOrIsLeftOut()
+        Dim folder As String = Path.Combine(Path.GetTempPath(), "mxf" & Guid.NewGuid.ToString("N"))
+        Directory.CreateDirectory(folder)
+        Try
+            Harness.WriteGuide(Path.Combine(folder, "guide.xml"), "A")
+            Dim tomorrow As String = Date.Today.AddDays(1).ToString("yyyyMMdd")
+            File.WriteAllText(Path.Combine(folder, "guide.xml"), File.ReadAllText(Path.Combine(folder, "guide.xml")).Replace(" stop=""" & Date.Today.ToString("yyyyMMdd") & "213000 +0100""", "").Replace(" stop=""" & tomorrow & "090000 +0100""", ""))
+            File.WriteAllText(Path.Combine(folder, "Channels.xml"), "<?xml version=""1.0""?><Channels><Channel id=""0"" cid=""A1"" name=""A One"" logo="""" HD=""False"" CAT="""" /></Channels>")
+            Dim run As New MxfRun With {.InputXMLTVfile = Path.Combine(folder, "guide.xml"), .ChannelsXML = Path.Combine(folder, "Channels.xml"), .ProviderString = "XMLTVNZ", .OutputMXFfile = Path.Combine(folder, "guide.mxf")}
+            run.Run()
+            Dim entries = XDocument.Load(Path.Combine(folder, "guide.mxf")).Root.Element("With").Element("ScheduleEntries").Elements("ScheduleEntry").ToArray()
+            Assert.Equal({"3600", "43200"}, entries.Select(Function(e) e.@duration).ToArray())
+        Finally
+            Directory.Delete(folder, True)
+        End Try
+    End Sub
+
+    ''' <summary>The page that App.xaml names as StartupUri is compiled into autoMXF.g.resources under that name, where WPF looks for it.</summary>
+    <Fact>
+    Public Sub StartupPageIsInTheBuiltResources()
+        Dim app As String = Path.Combine(Harness.Dir, "..", "..", "..", "..", "002_autoMXFWPF", "src", "autoMXF_WPF", "App.xaml")
+        Dim page As String = XDocument.Load(app).Root.@StartupUri.ToLowerInvariant().Replace(".xaml", ".baml")
+        Dim names As New List(Of String)
+        Using stream = GetType(MxfRun).Assembly.GetManifestResourceStream("autoMXF.g.resources"), reader As New Resources.ResourceReader(stream)
+            Dim entry = reader.GetEnumerator()
+            While entry.MoveNext()
+                names.Add(CStr(entry.Key))
+            End While
+        End Using
+        Assert.Contains(page, names)
+    End Sub
+
     ''' <summary>The overload without an error message throws what the command wrote to standard error; the others return it.</summary>
     <Fact>
     Public Sub RunThrowsOnStandardErrorOnlyWhereItHasNoErrorMessage()

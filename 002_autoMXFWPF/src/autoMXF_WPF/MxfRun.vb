@@ -55,9 +55,14 @@ Namespace autoMXF_WPF
             Return channels
         End Function
 
-        ''' <summary>The programmes of the channels that the channels file lists, matched on the XMLTV id.</summary>
+        ''' <summary>
+        ''' The programmes of the channels that the channels file lists, matched on the XMLTV id. A
+        ''' programme without stop ends where its channel's next programme starts; a channel's last
+        ''' programme without stop is left out.
+        ''' </summary>
         Friend Function ReadProgrammes(ByVal channels As List(Of TVChannel)) As List(Of TVProgramme)
             Dim programmes As New List(Of TVProgramme)
+            Dim withoutStop As New List(Of TVProgramme)
             Dim doc As New XmlDocument()
             Using reader As XmlReader = XmlReader.Create(InputXMLTVfile, New XmlReaderSettings With {.DtdProcessing = DtdProcessing.Ignore})
                 doc.Load(reader)
@@ -71,8 +76,12 @@ Namespace autoMXF_WPF
                 programme.description = node.SelectSingleNode("desc")?.InnerText
                 programme.rating = node.SelectSingleNode("rating/value")?.InnerText
                 programme.startTime = XmltvTime(node.GetAttribute("start"))
-                programme.stopTime = XmltvTime(node.GetAttribute("stop"))
+                If node.GetAttribute("stop") = "" Then withoutStop.Add(programme) Else programme.stopTime = XmltvTime(node.GetAttribute("stop"))
                 programmes.Add(programme)
+            Next
+            For Each programme As TVProgramme In withoutStop
+                Dim following As TVProgramme = programmes.Where(Function(p) p.channel = programme.channel AndAlso p.startTime > programme.startTime).OrderBy(Function(p) p.startTime).FirstOrDefault()
+                If following Is Nothing Then programmes.Remove(programme) Else programme.stopTime = following.startTime
             Next
             Return programmes
         End Function

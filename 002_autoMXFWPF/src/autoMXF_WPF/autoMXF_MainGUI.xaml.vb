@@ -1,7 +1,8 @@
 Namespace autoMXF_WPF
     ''' <summary>
-    ''' Shows and saves the settings and starts the run. A start argument named like a setting
-    ''' (for example inputXMLTVfile=guide.xml) overrides it; "run" runs at once and closes.
+    ''' Shows and saves the settings and starts the run. A start argument inputXMLTVfile, ChannelsXML,
+    ''' ProviderString or outputMXFfile (for example inputXMLTVfile=guide.xml) overrides that setting;
+    ''' "run" runs at once and closes.
     ''' </summary>
     Partial Public Class autoMXF_MainGUI
         Inherits System.Windows.Window
