@@ -12,7 +12,7 @@ Public Class GrabberTests
         Return Path.Combine(Harness.Dir, "conf", "XMLTV" & name & ".conf")
     End Function
 
-    ''' <summary>Selecting an option 2 country shows its conf file's channels; Save writes them back in that form with the time shift.</summary>
+    ''' <summary>Selecting an option 2 country after KaZeR shows its conf file's channels in place of the KaZeR box; Save writes them back in that form with the time shift.</summary>
     <Fact>
     Public Sub CountryConfIsShownAndSavedBackInItsForm()
         Harness.SetValue("option", "2", "Spain")
@@ -26,7 +26,13 @@ Public Class GrabberTests
                        form.Get(Of ComboBoxItem)("dennovi").Items.Add("1")
                        form.Get(Of ComboBoxItem)("dennovi").SelectedIndex = 0
                        lista.Items.Add("Spain", True)
+                       lista.Items.Add("KaZeR", False)
+                       form.Get(Of RibbonTabItem)("ribbonTabItem1").Select()
+                       lista.SelectedIndex = 1
+                       Assert.True(form.Get(Of TextBox)("kazer_box").Visible)
                        lista.SelectedIndex = 0
+                       Assert.True(config.Visible)
+                       Assert.False(form.Get(Of TextBox)("kazer_box").Visible)
                        Assert.Equal({"la1 La 1", "la2 La 2"}, config.Items.Cast(Of Object).Select(Function(i) i.ToString).ToArray())
                        Assert.True(config.GetItemChecked(0))
                        Assert.False(config.GetItemChecked(1))
@@ -80,6 +86,21 @@ Public Class GrabberTests
         Dim kazer = XDocument.Load(Path.Combine(Harness.Dir, "RAW", "KaZeR.xml"))
         Assert.Equal("kazer.42", kazer.Root.Element("channel").@id)
         Assert.False(File.Exists(Path.Combine(Harness.Dir, "RAW", "DVBviewer.xml")))
+    End Sub
+
+    ''' <summary>After the stand-in's register, epgstream.net's downloader is where autoEPG looks: its configuration runs and Grabb One writes its file.</summary>
+    <Fact>
+    Public Sub EpgstreamDownloaderIsConfiguredAndGrabbed()
+        Assert.True(File.Exists(FileIO.SpecialDirectories.ProgramFiles & "\epgStream.net\xmltvDownload\xmltvDownload.exe"))
+        Dim form = Harness.StartBehindRegistration()
+        Harness.Ui(Sub()
+                       form.Call("Button4_Click", form, EventArgs.Empty)
+                       Assert.Contains("recorded: --configure", form.Get(Of TextBox)("cmdFlow").Text)
+                       form.Get(Of CheckedListBox)("lista").Items.Add("epgstream.net", True)
+                       form.Get(Of CheckedListBox)("lista").SelectedIndex = 0
+                       form.Call("ButtonItem5_Click", form, EventArgs.Empty)
+                   End Sub)
+        Assert.Equal("epgstream.1", XDocument.Load(Path.Combine(Harness.Dir, "RAW", "epgstream.xml")).Root.Element("channel").@id)
     End Sub
 
     ''' <summary>A USB disk that appears raises Arrived with its drive; the drive of USBpath starts the GO! chain.</summary>

@@ -8,16 +8,18 @@ Public Class InjectResetTests
         Harness.RegisterStub()
     End Sub
 
-    ''' <summary>Inject EPG hands the processed files to BigScreen EPG, with the LEDs and the power-off as set.</summary>
+    ''' <summary>Inject EPG hands BigScreen EPG each file, processed or else as grabbed, with the LEDs and the power-off as set.</summary>
     <Fact>
     Public Sub InjectRunsTheInjectorThenTheLedsAndPowerActions()
         Harness.WriteGuide(Path.Combine(Harness.Dir, "XMLTV", "A.xml"), "A")
+        Harness.WriteGuide(Path.Combine(Harness.Dir, "RAW", "A.xml"), "A")
+        Harness.WriteGuide(Path.Combine(Harness.Dir, "RAW", "B.xml"), "B")
         Harness.SetValue("LEDS", "1")
         Harness.SetValue("Power", "1")
         Harness.SetValue("PowerOff", "1")
         Dim form = Harness.StartBehindRegistration()
         Harness.Ui(Sub()
-                       form.Get(Of CheckedListBox)("XMLfiles").Items.Add("A", True)
+                       form.Get(Of CheckedListBox)("XMLfiles").Items.AddRange({"A", "B"})
                        form.Get(Of ProgressBarItem)("postoprog").Maximum = 5
                        form.Call("ButtonItem7_Click", form, EventArgs.Empty)
                        Assert.Equal(1, form.Get(Of ProgressBarItem)("postoprog").Value)
@@ -25,7 +27,7 @@ Public Class InjectResetTests
         ' The LEDs driver and the power action are started without waiting for them, so their records may come late.
         Harness.WaitFor(Function() {"USEREVENT2=1", "USEREVENT2=0", "-s -t 60"}.All(Function(c) Harness.StubCalls().Contains(c)))
         Dim calls = Harness.StubCalls()
-        Assert.Contains(calls, Function(c) c.EndsWith("XMLTV\A.xml"))
+        Assert.Contains(calls, Function(c) c.StartsWith("--import ") AndAlso c.Contains("XMLTV\A.xml ") AndAlso c.EndsWith("RAW\B.xml"))
         Assert.Contains("USEREVENT2=1", calls)
         Assert.Contains("USEREVENT2=0", calls)
         Assert.Contains("-s -t 60", calls)

@@ -37,8 +37,8 @@ Public Class ProcessTests
                            files.Items.Add("B", False)
                            form.Get(Of ProgressBarItem)("postoprog").Maximum = 20
                            form.Call("ButtonItem1_Click", form, EventArgs.Empty)
-                           ' 2 files taken in, 1 translated, 2 categorised, 1 shifted, 2 without descriptions.
-                           Assert.Equal(8, form.Get(Of ProgressBarItem)("postoprog").Value)
+                           ' 1 translated, 2 categorised, 1 shifted, 2 without descriptions: taking the files in is the grab's step.
+                           Assert.Equal(6, form.Get(Of ProgressBarItem)("postoprog").Value)
                            Assert.Equal("Familie Film", form.Get(Of TextBox)("TextBox5").Text)
                        End Sub)
         Finally
@@ -59,7 +59,7 @@ Public Class ProcessTests
         Assert.Contains("Morning news" & vbTab & "Morgen Nachrichten", File.ReadAllText(Path.Combine(Harness.Dir, "conf", "baseGerman.txt")))
     End Sub
 
-    ''' <summary>Local translation answers from the offline base alone, and the base is emptied when baseDays runs out.</summary>
+    ''' <summary>Local translation answers from the offline base alone; the base is emptied when baseDays days, not runs, have passed.</summary>
     <Fact>
     Public Sub OfflineBaseTranslatesAndIsReloadedWhenItsDaysRunOut()
         Harness.WriteGuide(Path.Combine(Harness.Dir, "RAW", "A.xml"), "A")
@@ -76,6 +76,10 @@ Public Class ProcessTests
                    End Sub)
         Assert.Equal({"Frühnachrichten", "Evening sport"}, Guide("XMLTV", "A").Root.Elements("programme").Take(2).Select(Function(p) p.Element("title").Value).ToArray())
         Assert.Equal("1", Harness.GetValue("baseDaysDay"))
+        Harness.Ui(Sub() form.Call("Process_all"))
+        Assert.True(File.Exists(Path.Combine(Harness.Dir, "conf", "baseGerman.txt")))
+        Assert.Equal("1", Harness.GetValue("baseDaysDay"))
+        Harness.SetValue("baseDaysDate", Date.Today.AddDays(-1).ToString("yyyyMMdd"))
         Harness.Ui(Sub() form.Call("Process_all"))
         Assert.False(File.Exists(Path.Combine(Harness.Dir, "conf", "baseGerman.txt")))
         Assert.Equal("0", Harness.GetValue("baseDaysDay"))

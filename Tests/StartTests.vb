@@ -45,6 +45,38 @@ Public Class StartTests
                    End Sub)
     End Sub
 
+    ''' <summary>
+    ''' "request code" keeps the e-mail and opens the request with the e-mail and the processor id. Mono
+    ''' has no handler for addresses, but runs a program named like the address from PATH: the test
+    ''' puts one there under the name of the request it expects.
+    ''' </summary>
+    <Fact>
+    Public Sub RequestCodeSendsTheMailAndTheProcessorId()
+        Dim processorId As String = ""
+        For Each processor As Object In autoEPG.WmiMoniker.GetObject("winmgmts:").InstancesOf("Win32_Processor")
+            processorId = processor.ProcessorId
+        Next
+        Dim folder As String = Path.Combine(Path.GetTempPath(), "handler" & Guid.NewGuid.ToString("N"))
+        Directory.CreateDirectory(folder)
+        Dim request As String = "mailto:?subject=autoEPG%20registration&body=" & Uri.EscapeDataString("user@example.org" & vbLf & processorId)
+        File.WriteAllText(Path.Combine(folder, request), "#!/bin/sh" & vbLf & "touch """ & Path.Combine(folder, "opened") & """" & vbLf)
+        Process.Start("chmod", "+x """ & Path.Combine(folder, request) & """").WaitForExit()
+        Dim searchPath As String = Environment.GetEnvironmentVariable("PATH")
+        Environment.SetEnvironmentVariable("PATH", folder & ":" & searchPath)
+        Try
+            Dim form = Harness.Start()
+            Harness.Ui(Sub()
+                           form.Get(Of TextBox)("TextBox13").Text = "user@example.org"
+                           form.Call("Button1_Click", form, EventArgs.Empty)
+                       End Sub)
+            Assert.True(Harness.WaitFor(Function() File.Exists(Path.Combine(folder, "opened"))))
+            Assert.Equal("user@example.org", Harness.GetValue("reg_mail"))
+        Finally
+            Environment.SetEnvironmentVariable("PATH", searchPath)
+            Directory.Delete(folder, True)
+        End Try
+    End Sub
+
     ''' <summary>With the "debug" and "Ox64" marker files the start skips the database and the automatic grab, without an exception.</summary>
     <Fact>
     Public Sub StartsWithTheDebugAndOx64Markers()

@@ -19,7 +19,8 @@ Public Class TabsTests
 
     ''' <summary>
     ''' Update fills the grid from two XMLTV files without repeating a channel; an edit with HD, logo
-    ''' and category is saved, comes back after a restart and stands in EPG\MCE.xml.
+    ''' and category is saved, comes back after a restart, where a click shows its category, and
+    ''' stands in EPG\MCE.xml.
     ''' </summary>
     <Fact>
     Public Sub ChannelsAreUpdatedEditedSavedAndReloaded()
@@ -38,18 +39,21 @@ Public Class TabsTests
                        Assert.Equal("A Two", form.Get(Of LabelItem)("LabelItem11").Text)
                        form.Get(Of CheckBoxItem)("CheckBoxItem6").Checked = True
                        form.Get(Of LabelItem)("LabelItem13").Text = "/logos/a2.png"
-                       form.Get(Of ComboBoxItem)("ComboBoxItem3").SelectedIndex = 3
+                       form.Get(Of ComboBoxItem)("ComboBoxItem3").SelectedIndex = 2
                        form.Call("ButtonItem20_Click", form, EventArgs.Empty)
                        form.Call("ButtonItem24_Click", form, EventArgs.Empty)
                        form.Close()
                    End Sub)
         Dim mce = XDocument.Load(Path.Combine(Harness.Dir, "EPG", "MCE.xml"))
         Dim a2 = mce.Root.Elements("Channel").Single(Function(c) c.@cid = "A2")
-        Assert.Equal({"True", "/logos/a2.png", "Sport", "A Two"}, {a2.@HD, a2.@logo, a2.@CAT, a2.@name})
+        Assert.Equal({"True", "/logos/a2.png", "Family/Kids", "A Two"}, {a2.@HD, a2.@logo, a2.@CAT, a2.@name})
         form = Harness.StartBehindRegistration()
         Harness.Ui(Sub()
                        Dim row = Grid(form).Rows(1)
-                       Assert.Equal({"A Two", "A2", "True", "/logos/a2.png", "Sport"}, {row.Cells(1).Value.ToString, row.Cells(2).Value.ToString, row.Cells(3).Value.ToString, row.Cells(4).Value.ToString, row.Cells(5).Value.ToString})
+                       Assert.Equal({"A Two", "A2", "True", "/logos/a2.png", "Family/Kids"}, {row.Cells(1).Value.ToString, row.Cells(2).Value.ToString, row.Cells(3).Value.ToString, row.Cells(4).Value.ToString, row.Cells(5).Value.ToString})
+                       Grid(form).CurrentCell = row.Cells(1)
+                       form.Call("chGridd_CellClick", Grid(form), New DataGridViewCellEventArgs(1, 1))
+                       Assert.Equal(2, form.Get(Of ComboBoxItem)("ComboBoxItem3").SelectedIndex)
                    End Sub)
     End Sub
 
@@ -76,7 +80,7 @@ Public Class TabsTests
                    End Sub)
     End Sub
 
-    ''' <summary>Choosing a channel and a day lists that day's programmes with their times; Show Listings opens them in FS.</summary>
+    ''' <summary>Previous and next file, a channel and a day list that day's programmes with their times; Show Listings opens them in FS.</summary>
     <Fact>
     Public Sub ListingsShowTheChosenChannelsDayAndTheListingsWindow()
         Harness.WriteGuide(Path.Combine(Harness.Dir, "RAW", "A.xml"), "A")
@@ -84,7 +88,8 @@ Public Class TabsTests
         Harness.Ui(Sub()
                        Dim files = form.Get(Of ComboBoxItem)("ComboBoxItem4")
                        files.Items.Add("A")
-                       form.Call("ButtonItem22_Click_1", form, EventArgs.Empty)
+                       form.Get(Of ButtonItem)("ButtonItem25").PerformClick()
+                       form.Get(Of ButtonItem)("ButtonItem22").PerformClick()
                        form.Call("ButtonItem23_Click", form, EventArgs.Empty)
                        Dim lvw = form.Get(Of DataGridView)("lvw1")
                        Assert.Equal(2, form.Get(Of ComboBox)("cboDay").Items.Count)

@@ -35,15 +35,48 @@ Public Class WindowTests
                    End Sub)
     End Sub
 
-    ''' <summary>A restored mini GUI choice opens the mini window at the start.</summary>
+    ''' <summary>Each stage shows its icon in the Progress bar and hides the others.</summary>
+    <Fact>
+    Public Sub StagesShowTheirIcons()
+        Harness.RegisterStub()
+        Dim form = Harness.StartBehindRegistration()
+        Harness.Ui(Sub()
+                       form.Get(Of RibbonTabItem)("RibbonTabItem2").Select()
+                       form.Call("ButtonItem7_Click", form, EventArgs.Empty)
+                       Assert.True(form.Get(Of PictureBox)("imgB").Visible)
+                       form.Call("ButtonItem27_Click", form, EventArgs.Empty)
+                       Assert.True(form.Get(Of PictureBox)("imgCopy").Visible)
+                       Assert.False(form.Get(Of PictureBox)("imgB").Visible)
+                   End Sub)
+    End Sub
+
+    ''' <summary>The quick access toolbar stands in the ribbon's strip, and Ctrl+N reaches New Document, which resets the files.</summary>
+    <Fact>
+    Public Sub QuickAccessToolbarIsShownAndCtrlNResets()
+        Harness.WriteGuide(Path.Combine(Harness.Dir, "RAW", "A.xml"), "A")
+        Dim form = Harness.StartBehindRegistration()
+        Harness.Ui(Sub()
+                       For Each name In {"buttonChangeStyle", "buttonSave", "buttonNew"}
+                           Dim shown As Control = form.Get(Of ButtonItem)(name).HostControl
+                           Assert.True(form.Get(Of RibbonControl)("ribbonControl1").Contains(shown) AndAlso shown.Visible, name)
+                       Next
+                       form.Call("ProcessCmdKey", New Message(), Keys.Control Or Keys.N)
+                   End Sub)
+        Assert.Empty(Directory.GetFiles(Path.Combine(Harness.Dir, "RAW")))
+    End Sub
+
+    ''' <summary>A restored mini GUI choice opens the mini window at the start; a stage shows its icon there, the way back to the main window.</summary>
     <Fact>
     Public Sub StartShowsTheRestoredMode()
-        Dim form = Harness.Start()
+        Dim form = Harness.StartBehindRegistration()
         Harness.Ui(Sub()
                        form.Get(Of CheckBoxItem)("CheckBoxItem11").Checked = True
                        form.Call("frmMain_Shown", form, EventArgs.Empty)
-                       Assert.True(autoEPG.My.MyProject.Forms.miniGUI.Visible)
+                       Dim mini = autoEPG.My.MyProject.Forms.miniGUI
+                       Assert.True(mini.Visible)
                        Assert.False(form.Visible)
+                       form.Call("Process_all")
+                       Assert.Equal({"imgED"}, mini.Controls.OfType(Of PictureBox).Where(Function(p) p.Visible).Select(Function(p) p.Name).ToArray())
                    End Sub)
     End Sub
 

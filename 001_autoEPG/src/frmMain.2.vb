@@ -92,21 +92,22 @@ Partial Public Class frmMain
         Dim j As Integer = 1
         Dim z As Integer
 
-        ' Reads CPU_1 through CPU_<ProcessorCount>, while SaveMe writes keys starting at CPU_0. z
-        ' sums the 1-based numbers of the selected processors; for example, CPU_1 and CPU_3 set
-        ' gives z = 4 and k = 2.
-        For cpu = 1 To Environment.ProcessorCount
-            ' A missing value compares as unequal to 1 and counts as unselected. A stored "1"
-            ' string compares equal after numeric conversion.
-            If My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\autoEPG", "CPU_" & cpu, Nothing) = 1 Then
-                z = z + cpu
+        ' Reads CPU_0 through CPU_<ProcessorCount - 1>, the keys SaveMe writes. z is the mask of the
+        ' selected processors; for example, CPU_0 and CPU_2 set gives z = 5 and k = 2.
+        For cpu = 0 To Environment.ProcessorCount - 1
+            ' A missing value counts as selected, as frmMain_Load shows it. A stored "1" string
+            ' compares equal after numeric conversion.
+            If My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\autoEPG", "CPU_" & cpu, "1") = 1 Then
+                z = z + (1 << cpu)
                 k = k + 1
             End If
         Next
 
-        If k = Environment.ProcessorCount Then
+        If k = Environment.ProcessorCount Or k = 0 Then
             Exit Sub
         End If
+        ' The program runs on the selected processors, and the grabbers it starts inherit them.
+        Process.GetCurrentProcess().ProcessorAffinity = New IntPtr(z)
     End Sub
 
     Private Sub noGUI()

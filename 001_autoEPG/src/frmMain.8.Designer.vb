@@ -644,7 +644,7 @@ Partial Class frmMain
         Me.ComboItem15.Text = "Movies"
         'ComboItem16
         Me.ComboItem16.BackColor = System.Drawing.Color.LightSkyBlue
-        Me.ComboItem16.Text = "Family / Kids"
+        Me.ComboItem16.Text = "Family/Kids"
         'ComboItem17
         Me.ComboItem17.BackColor = System.Drawing.Color.DarkBlue
         Me.ComboItem17.ForeColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))

@@ -46,8 +46,15 @@ Partial Public Class frmMain
     ''' <summary>
     ''' Loads the conf file: a line starting with selected is a ticked channel, one starting with
     ''' unselected an unticked one, each shown without its prefix; every other line goes to preConfig.
+    ''' The panel shows config and preConfig and hides the other sources' controls, as the *_open
+    ''' routines set it.
     ''' </summary>
     Private Sub LoadConf(ByVal selected As String, ByVal unselected As String)
+        For Each other As Control In {PictureBox5, Button3, editBox, Button4, PictureBox1, kazer_box, kazer_label, kazer_help}
+            other.Visible = False
+        Next
+        config.Visible = True
+        preConfig.Visible = True
         If Not File.Exists(ConfFileName()) Then Exit Sub
         For Each line As String In File.ReadAllLines(ConfFileName())
             If line.StartsWith(unselected) Then
@@ -163,14 +170,15 @@ Partial Public Class frmMain
             arguments = If(source = "KaZeR", "--id """ & My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\autoEPG\KaZeR", "ID", Nothing) & """", "")
         End If
         arguments &= " --output """ & Application.StartupPath & "\RAW\" & name & ".xml"" --days " & days
+        ShowStage("imgG")
         AddText("grabbing " & source & " started at: " & CStr(TimeOfDay))
         RunGrabber(program, arguments)
         If File.Exists(Application.StartupPath & "\RAW\" & name & ".xml") AndAlso Not XMLfiles.Items.Contains(name) Then ListGuideFile(name)
     End Sub
 
-    ''' <summary>Lists a grabbed file where frmMain_Load lists them: XMLfiles (unticked), ListBox1 and ComboBoxItem4.</summary>
+    ''' <summary>Lists a grabbed file where frmMain_Load lists them: XMLfiles (ticked as its translate value says), ListBox1 and ComboBoxItem4.</summary>
     Private Sub ListGuideFile(ByVal name As String)
-        XMLfiles.Items.Add(name, CheckState.Unchecked)
+        XMLfiles.Items.Add(name, If(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\autoEPG\translate\", name, Nothing) = "1", CheckState.Checked, CheckState.Unchecked))
         ListBox1.Items.Add(name)
         ComboBoxItem4.Items.Add(name)
     End Sub

@@ -11,6 +11,17 @@ Partial Public Class frmMain
         Return My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\autoEPG\", name, "nothing") = "1"
     End Function
 
+    ''' <summary>
+    ''' Shows the icons named for the running stage in the Progress bar and in the mini window, and
+    ''' hides the other stage icons: imgG grab, imgED processing, imgI and imgB (BigScreen EPG) inject,
+    ''' imgCopy the server/client copy. A shown icon of the mini window brings the main one back.
+    ''' </summary>
+    Private Sub ShowStage(ByVal ParamArray icons As String())
+        For Each icon As PictureBox In {imgG, imgB, imgCopy, miniGUI.imgG, miniGUI.imgED, miniGUI.imgI, miniGUI.imgB, miniGUI.imgCopy}
+            icon.Visible = icons.Contains(icon.Name)
+        Next
+    End Sub
+
     Private Sub StepDone()
         postoprog.Value = Math.Min(postoprog.Value + 1, postoprog.Maximum)
         postoprog.Refresh()
@@ -20,10 +31,12 @@ Partial Public Class frmMain
     ''' <summary>
     ''' Takes each grabbed file from RAW\ into XMLTV\ and runs the steps that frmMain_Load counts
     ''' for postoprog, in its order: translation of the ticked files, categories, fix errors, series,
-    ''' descriptions, time shift and removal of descriptions. Each step on a file moves postoprog by one.
+    ''' descriptions, time shift and removal of descriptions. Each step on a file moves postoprog by one;
+    ''' the copy is not a step of its own (frmMain_Load counts one step a file for the grab).
     ''' </summary>
     Private Sub Process_all()
         If Not m_Registered Then Exit Sub
+        ShowStage("imgED")
         LEDs(1, 1)
         postoprog.Visible = True
         CleanBase()
@@ -33,7 +46,6 @@ Partial Public Class frmMain
             If File.Exists(Application.StartupPath & "\RAW\" & item.ToString & ".xml") Then
                 File.Copy(Application.StartupPath & "\RAW\" & item.ToString & ".xml", XmltvFile(item.ToString), True)
             End If
-            StepDone()
         Next
         For Each item As Object In XMLfiles.CheckedItems
             EditGuide(item.ToString, Sub(doc) TranslateAll(doc, item.ToString, "title"))
@@ -126,11 +138,14 @@ Partial Public Class frmMain
     End Function
 
     ''' <summary>
-    ''' baseDaysDay counts the runs since the base was last reloaded; with "periodically reload the
-    ''' base" on, the base is emptied once it reaches baseDays.
+    ''' baseDaysDay counts the days since the base was last reloaded, from the day of the run that
+    ''' last counted (baseDaysDate); with "periodically reload the base" on, the base is emptied once
+    ''' it reaches baseDays.
     ''' </summary>
     Private Sub CleanBase()
-        Dim day As Integer = Val(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\autoEPG\", "baseDaysDay", "0")) + 1
+        Dim counted As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\autoEPG\", "baseDaysDate", Nothing)
+        Dim passed As Integer = If(Len(counted) = 0, 1, CInt(Today.Subtract(Date.ParseExact(counted, "yyyyMMdd", Globalization.CultureInfo.InvariantCulture)).TotalDays))
+        Dim day As Integer = Val(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\autoEPG\", "baseDaysDay", "0")) + passed
         If Setting("cleanBase") AndAlso day >= Val(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\autoEPG\", "baseDays", "0")) Then
             For Each f As String In Directory.GetFiles(Application.StartupPath & "\conf\", "base*.txt")
                 File.Delete(f)
@@ -138,6 +153,7 @@ Partial Public Class frmMain
             day = 0
         End If
         My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\autoEPG\", "baseDaysDay", day.ToString)
+        My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\autoEPG\", "baseDaysDate", Today.ToString("yyyyMMdd"))
     End Sub
 
     ''' <summary>Mends what translation leaves in titles: entities, doubled spaces and a lower-case first letter.</summary>
@@ -196,18 +212,20 @@ Partial Public Class frmMain
 
     ''' <summary>
     ''' With "use autoEPG" the files go through conf\tvxb.mxf and xmltvMERGE; otherwise BigScreen EPG
-    ''' takes the processed files. The injector's finished run is its one postoprog step (the "%"
-    ''' line); then the power action the settings ask for.
+    ''' takes each listed file, processed where it is, else as grabbed. The injector's finished run is
+    ''' its one postoprog step (the "%" line); then the power action the settings ask for.
     ''' </summary>
     Private Sub Inject_em()
         If Not m_Registered Then Exit Sub
+        ShowStage("imgI", "imgB")
         LEDs(2, 1)
         If Setting("OwnINJECT") Then
             xmltvMERGE()
         Else
             Dim files As New List(Of String)
             For Each item As Object In XMLfiles.Items
-                If File.Exists(XmltvFile(item.ToString)) Then files.Add("""" & XmltvFile(item.ToString) & """")
+                Dim guide As String = If(File.Exists(XmltvFile(item.ToString)), XmltvFile(item.ToString), Application.StartupPath & "\RAW\" & item.ToString & ".xml")
+                If File.Exists(guide) Then files.Add("""" & guide & """")
             Next
             RunGrabber(AppPath("bsEPG.exe"), "--import " & String.Join(" ", files))
         End If
@@ -278,6 +296,7 @@ Partial Public Class frmMain
 
     ''' <summary>The server hands its processed files on: zipped onto USBpath, and in FTP mode uploaded; onUSB mode copies them.</summary>
     Private Sub SyncServer()
+        ShowStage("imgCopy")
         Dim usbPath As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\autoEPG\", "USBpath", Nothing)
         Select Case My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\autoEPG\", "Pmode", Nothing)
             Case "onUSB mode"
@@ -290,8 +309,9 @@ Partial Public Class frmMain
         End Select
     End Sub
 
-    ''' <summary>The client takes the server's files in: downloaded in FTP mode and unzipped; onUSB mode copies them.</summary>
+    ''' <summary>The client takes the server's files in (downloaded in FTP mode and unzipped; onUSB mode copies them) and lists them.</summary>
     Private Sub SyncClient()
+        ShowStage("imgCopy")
         Dim usbPath As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\autoEPG\", "USBpath", Nothing)
         Select Case My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\autoEPG\", "Pmode", Nothing)
             Case "onUSB mode"
@@ -303,6 +323,9 @@ Partial Public Class frmMain
             Case Else
                 UNzipIT()
         End Select
+        For Each f As String In Directory.GetFiles(Application.StartupPath & "\XMLTV\", "*.xml")
+            If Not XMLfiles.Items.Contains(Path.GetFileNameWithoutExtension(f)) Then ListGuideFile(Path.GetFileNameWithoutExtension(f))
+        Next
     End Sub
 
     Private Sub ButtonItem27_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem27.Click

@@ -21,7 +21,9 @@ Partial Public Class frmMain
         RibbonTabItem8.Enabled = True
         Settings.Enabled = True
         ComboBoxItem4.Enabled = True
+        ButtonItem22.Enabled = True
         ButtonItem23.Enabled = True
+        ButtonItem25.Enabled = True
         cboChannel.Enabled = True
         cboDay.Enabled = True
     End Sub
@@ -62,10 +64,17 @@ Partial Public Class frmMain
 
 #Region "Registration"
 
-    ''' <summary>Keeps the e-mail and opens the request for a code in the program's own way of opening an address.</summary>
+    ''' <summary>
+    ''' Keeps the e-mail and opens the request for a code in the program's own way of opening an
+    ''' address, with the e-mail and this machine's processor id, read as frmMain_Load reads it.
+    ''' </summary>
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\autoEPG\", "reg_mail", TextBox13.Text)
-        Process.Start("mailto:?subject=autoEPG%20registration&body=" & Uri.EscapeDataString(TextBox13.Text))
+        Dim processorId As String = ""
+        For Each itemX As Object In GetObject("winmgmts:").InstancesOf("Win32_Processor")
+            processorId = itemX.ProcessorId
+        Next
+        Process.Start("mailto:?subject=autoEPG%20registration&body=" & Uri.EscapeDataString(TextBox13.Text & vbLf & processorId))
     End Sub
 
     ''' <summary>Stores the e-mail and the code; frmMain_Load checks them at the next start.</summary>

@@ -36,18 +36,28 @@ Namespace DevComponents.DotNetBar
         End Sub
 
         Protected Overridable Sub OnItemsChanged()
-            Row.Controls.Clear()
-            For Each item As BaseItem In Items
-                Row.Controls.Add(item.HostControl)
+            ShowItems(Row, Items)
+        End Sub
+
+        ''' <summary>The row shows the items' controls, in their order.</summary>
+        Protected Shared Sub ShowItems(row As FlowLayoutPanel, items As IEnumerable(Of BaseItem))
+            row.Controls.Clear()
+            For Each item As BaseItem In items
+                row.Controls.Add(item.HostControl)
             Next
         End Sub
+
+        ''' <summary>The items this host shows.</summary>
+        Protected Overridable Function ShownItems() As IEnumerable(Of BaseItem)
+            Return Items
+        End Function
 
         ''' <summary>Every item shown by the item hosts inside a control.</summary>
         Public Shared Iterator Function ItemsOf(parent As Control) As IEnumerable(Of BaseItem)
             For Each child As Control In parent.Controls
                 Dim host As ItemHost = TryCast(child, ItemHost)
                 If host IsNot Nothing Then
-                    For Each item As BaseItem In host.Items
+                    For Each item As BaseItem In host.ShownItems()
                         For Each inner As BaseItem In item.AllItems()
                             Yield inner
                         Next
@@ -179,15 +189,20 @@ Namespace DevComponents.DotNetBar
         Public Property QatRemoveItemText As String
     End Class
 
-    ''' <summary>Its items (the tabs first) in a strip at the top, and below it the panel of the selected tab.</summary>
+    ''' <summary>
+    ''' A strip at the top: the quick access toolbar in its first row, its items (the tabs first) in
+    ''' the second; below it the panel of the selected tab.
+    ''' </summary>
     Public Class RibbonControl
         Inherits ItemHost
 
-        Private Const StripHeight As Integer = 28
+        Private Const RowHeight As Integer = 28
+        Private Const StripHeight As Integer = 2 * RowHeight
+        Private ReadOnly QuickRow As New FlowLayoutPanel With {.AutoSize = True, .AutoSizeMode = AutoSizeMode.GrowAndShrink, .WrapContents = False, .Location = New Point(2, 2)}
         Private m_ColorTable As Rendering.eOffice2007ColorScheme
         Private m_TitleText As String
 
-        Public ReadOnly Property QuickToolbarItems As New SubItemsCollection(Sub() Return)
+        Public ReadOnly Property QuickToolbarItems As New SubItemsCollection(Sub() ShowItems(QuickRow, QuickToolbarItems))
         Public ReadOnly Property TabGroups As New SubItemsCollection(Sub() Return)
         Public ReadOnly Property SystemText As New RibbonSystemText()
         Public Property AutoExpand As Boolean
@@ -218,6 +233,16 @@ Namespace DevComponents.DotNetBar
                 StyleManager.Paint(target, Rendering.SchemeColor(value), Rendering.SchemeColor(value))
             End Set
         End Property
+
+        Public Sub New()
+            Row.Location = New Point(2, 2 + RowHeight)
+            Controls.Add(QuickRow)
+        End Sub
+
+        ''' <summary>The quick access toolbar's items answer their shortcuts as the others do.</summary>
+        Protected Overrides Function ShownItems() As IEnumerable(Of BaseItem)
+            Return Items.Concat(QuickToolbarItems)
+        End Function
 
         Protected Overrides Sub OnParentChanged(e As EventArgs)
             MyBase.OnParentChanged(e)

@@ -5,7 +5,7 @@
 '   --serve URL   the online translation service: GET URL?to=LANGUAGE&text=TEXT answers the text
 '        translated word by word from words.tsv;
 '   --register    points autoEPG's registry entries (App Paths, the LEDs driver, DigiGuide) at
-'        this program;
+'        this program, and copies it to where autoEPG looks for epgstream.net's downloader;
 '   anything else (injectors, LEDs driver, power actions, processors): the call is recorded.
 ' Every call is recorded, one file a call, in the folder "calls" beside this program.
 Imports System.IO
@@ -15,7 +15,9 @@ Imports System.Xml
 
 Namespace HostStub
     Module Program
-        Private ReadOnly Here As String = AppDomain.CurrentDomain.BaseDirectory
+        ' The folder of this program, from its own path: started by a path with backslashes (autoEPG's
+        ' epgstream.net downloader), Mono can't give the AppDomain's base directory.
+        Private ReadOnly Here As String = Path.GetDirectoryName(Path.GetFullPath(LocalPath(Environment.GetCommandLineArgs()(0))))
 
         Function Main(ByVal args As String()) As Integer
             Record(String.Join(" ", args))
@@ -151,7 +153,10 @@ Namespace HostStub
 
 #End Region
 
-        ''' <summary>The registry entries through which autoEPG finds its outside programs, all pointing here.</summary>
+        ''' <summary>
+        ''' The registry entries through which autoEPG finds its outside programs, all pointing here,
+        ''' and this program copied to where autoEPG looks for epgstream.net's downloader.
+        ''' </summary>
         Private Sub Register()
             Dim me_ As String = Path.Combine(Here, "hoststub.exe")
             For Each exe As String In {"xmltv.exe", "DigiGuide.exe", "XMLTVGUI.exe", "myTheatreEPG.exe", "DVBViewerEPG.exe", "KaZeR.exe", "bsEPG.exe", "shutdown.exe", "rundll32.exe"}
@@ -159,6 +164,9 @@ Namespace HostStub
             Next
             My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\Windows\CurrentVersion\Run", "LEDSdriver", me_)
             My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\Software\Microsoft\Windows\CurrentVersion\Uninstall\DigiGuide TV Guide", "DisplayName", "DigiGuide TV Guide")
+            Dim downloader As String = Path.Combine(My.Computer.FileSystem.SpecialDirectories.ProgramFiles, "epgStream.net", "xmltvDownload", "xmltvDownload.exe")
+            Directory.CreateDirectory(Path.GetDirectoryName(downloader))
+            File.Copy(me_, downloader, True)
             Console.WriteLine("registered " & me_)
         End Sub
     End Module
