@@ -57,13 +57,7 @@ Partial Public Class frmMain
             Me.CHTableAdapter.Fill(Me.ChannelsDataSet2.CH)
         End If
         listFile = 0
-        Dim processorId As String = ""
-        Dim processor As Object = GetObject("winmgmts:").InstancesOf("Win32_Processor")
-        Dim itemX As Object
-        ' On a machine with several processors only the last ProcessorId is kept.
-        For Each itemX In processor
-            processorId = itemX.ProcessorId
-        Next itemX
+        Dim processorId As String = ReadProcessorId()
         Dim pcname As String = My.Computer.Name
         ' An address of three or more characters is treated as entered, and the field is locked so
         ' the registered address can't be edited.

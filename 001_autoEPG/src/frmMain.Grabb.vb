@@ -173,11 +173,12 @@ Partial Public Class frmMain
         ShowStage("imgG")
         AddText("grabbing " & source & " started at: " & CStr(TimeOfDay))
         RunGrabber(program, arguments)
-        If File.Exists(Application.StartupPath & "\RAW\" & name & ".xml") AndAlso Not XMLfiles.Items.Contains(name) Then ListGuideFile(name)
+        If File.Exists(Application.StartupPath & "\RAW\" & name & ".xml") Then ListGuideFile(name)
     End Sub
 
-    ''' <summary>Lists a grabbed file where frmMain_Load lists them: XMLfiles (ticked as its translate value says), ListBox1 and ComboBoxItem4.</summary>
+    ''' <summary>Lists a grabbed file not listed yet where frmMain_Load lists them: XMLfiles (ticked as its translate value says), ListBox1 and ComboBoxItem4.</summary>
     Private Sub ListGuideFile(ByVal name As String)
+        If XMLfiles.Items.Contains(name) Then Exit Sub
         XMLfiles.Items.Add(name, If(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\autoEPG\translate\", name, Nothing) = "1", CheckState.Checked, CheckState.Unchecked))
         ListBox1.Items.Add(name)
         ComboBoxItem4.Items.Add(name)

@@ -69,6 +69,11 @@ Partial Public Class frmMain
         Return Application.StartupPath & "\XMLTV\" & name & ".xml"
     End Function
 
+    ''' <summary>A listed guide's file: processed where it is, else as grabbed.</summary>
+    Private Function GuideFile(ByVal name As String) As String
+        Return If(File.Exists(XmltvFile(name)), XmltvFile(name), Application.StartupPath & "\RAW\" & name & ".xml")
+    End Function
+
     Private Sub ForEachFile(ByVal files As List(Of String), ByVal work As Action(Of String))
         For Each name As String In files
             If File.Exists(XmltvFile(name)) Then work(name)
@@ -224,7 +229,7 @@ Partial Public Class frmMain
         Else
             Dim files As New List(Of String)
             For Each item As Object In XMLfiles.Items
-                Dim guide As String = If(File.Exists(XmltvFile(item.ToString)), XmltvFile(item.ToString), Application.StartupPath & "\RAW\" & item.ToString & ".xml")
+                Dim guide As String = GuideFile(item.ToString)
                 If File.Exists(guide) Then files.Add("""" & guide & """")
             Next
             RunGrabber(AppPath("bsEPG.exe"), "--import " & String.Join(" ", files))
@@ -324,7 +329,7 @@ Partial Public Class frmMain
                 UNzipIT()
         End Select
         For Each f As String In Directory.GetFiles(Application.StartupPath & "\XMLTV\", "*.xml")
-            If Not XMLfiles.Items.Contains(Path.GetFileNameWithoutExtension(f)) Then ListGuideFile(Path.GetFileNameWithoutExtension(f))
+            ListGuideFile(Path.GetFileNameWithoutExtension(f))
         Next
     End Sub
 

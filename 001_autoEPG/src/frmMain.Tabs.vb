@@ -66,16 +66,24 @@ Partial Public Class frmMain
 
     ''' <summary>
     ''' Keeps the e-mail and opens the request for a code in the program's own way of opening an
-    ''' address, with the e-mail and this machine's processor id, read as frmMain_Load reads it.
+    ''' address, with the e-mail and this machine's processor id, which frmMain_Load checks too.
     ''' </summary>
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\autoEPG\", "reg_mail", TextBox13.Text)
-        Dim processorId As String = ""
-        For Each itemX As Object In GetObject("winmgmts:").InstancesOf("Win32_Processor")
-            processorId = itemX.ProcessorId
-        Next
-        Process.Start("mailto:?subject=autoEPG%20registration&body=" & Uri.EscapeDataString(TextBox13.Text & vbLf & processorId))
+        Process.Start("mailto:?subject=autoEPG%20registration&body=" & Uri.EscapeDataString(TextBox13.Text & vbLf & ReadProcessorId()))
     End Sub
+
+    ''' <summary>This machine's processor id, through WMI.</summary>
+    Private Function ReadProcessorId() As String
+        Dim processorId As String = ""
+        Dim processor As Object = GetObject("winmgmts:").InstancesOf("Win32_Processor")
+        Dim itemX As Object
+        ' On a machine with several processors only the last ProcessorId is kept.
+        For Each itemX In processor
+            processorId = itemX.ProcessorId
+        Next itemX
+        Return processorId
+    End Function
 
     ''' <summary>Stores the e-mail and the code; frmMain_Load checks them at the next start.</summary>
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
@@ -155,8 +163,7 @@ Partial Public Class frmMain
     ''' <summary>Reads the file chosen in ComboBoxItem4 (processed if it is, else as grabbed) and offers its channels and days.</summary>
     Private Sub ButtonItem23_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem23.Click
         If ComboBoxItem4.SelectedItem Is Nothing Then Exit Sub
-        Dim fileName As String = Application.StartupPath & "\XMLTV\" & ComboBoxItem4.SelectedItem.ToString & ".xml"
-        If Not File.Exists(fileName) Then fileName = Application.StartupPath & "\RAW\" & ComboBoxItem4.SelectedItem.ToString & ".xml"
+        Dim fileName As String = GuideFile(ComboBoxItem4.SelectedItem.ToString)
         If Not File.Exists(fileName) Then Exit Sub
         Dim names As New Dictionary(Of String, String)
         cboChannel.Items.Clear()
