@@ -46,6 +46,33 @@ Public Class GrabberTests
         Assert.Equal("1", Harness.GetValue("grabb", "Spain"))
     End Sub
 
+    ''' <summary>
+    ''' TVxB without its ini shows an empty edit box, and Save writes the ini. Mono with MONO_IOMAP
+    ''' takes C:\ProgramData\TVxb\ini for a folder named "C:" in the current one.
+    ''' </summary>
+    <Fact>
+    Public Sub TvxbIniIsWrittenWhereNoneWasYet()
+        Dim ini As String = Path.Combine(Environment.CurrentDirectory, "C:", "ProgramData", "TVxb", "ini")
+        Directory.CreateDirectory(ini)
+        Try
+            Dim form = Harness.StartBehindRegistration()
+            Harness.Ui(Sub()
+                           form.Get(Of ComboBoxItem)("lannG").Items.Add("German")
+                           form.Get(Of ComboBoxItem)("lannG").SelectedIndex = 0
+                           form.Get(Of ComboBoxItem)("dennovi").Items.Add("1")
+                           form.Get(Of ComboBoxItem)("dennovi").SelectedIndex = 0
+                           form.Get(Of CheckedListBox)("lista").Items.Add("TVxB", True)
+                           form.Get(Of CheckedListBox)("lista").SelectedIndex = 0
+                           Assert.Equal("", form.Get(Of TextBox)("editBox").Text)
+                           form.Get(Of TextBox)("editBox").Text = "[TVxb]"
+                           form.Call("ButtonItem2_Click", form, EventArgs.Empty)
+                       End Sub)
+            Assert.Equal("[TVxb]", File.ReadAllText(Path.Combine(ini, "TVxb.ini")))
+        Finally
+            Directory.Delete(Path.Combine(Environment.CurrentDirectory, "C:"), True)
+        End Try
+    End Sub
+
     ''' <summary>A country whose conf file is missing shows the offline lines.</summary>
     <Fact>
     Public Sub CountryWithoutConfShowsGrabberOffline()
@@ -88,6 +115,28 @@ Public Class GrabberTests
         Assert.False(File.Exists(Path.Combine(Harness.Dir, "RAW", "DVBviewer.xml")))
     End Sub
 
+    ''' <summary>Each line that a grabber writes to standard error is shown, the first too.</summary>
+    <Fact>
+    Public Sub GrabbersErrorLinesAreShown()
+        Dim grabber As String = Path.Combine(Path.GetTempPath(), "grabber" & Guid.NewGuid.ToString("N"))
+        File.WriteAllText(grabber, "#!/bin/sh" & vbLf & "echo first error >&2" & vbLf & "echo second error >&2" & vbLf)
+        Process.Start("chmod", "+x " & grabber).WaitForExit()
+        Microsoft.Win32.Registry.SetValue("HKEY_LOCAL_MACHINE\Software\Microsoft\Windows\CurrentVersion\App Paths\KaZeR.exe", "", grabber)
+        Try
+            Dim form = Harness.StartBehindRegistration()
+            Harness.Ui(Sub()
+                           form.Get(Of CheckedListBox)("lista").Items.Add("KaZeR", True)
+                           form.Get(Of CheckedListBox)("lista").SelectedIndex = 0
+                           form.Call("ButtonItem5_Click", form, EventArgs.Empty)
+                           Assert.True(Harness.WaitFor(Function() form.Get(Of TextBox)("cmdFlow").Text.Contains("second error")))
+                           Assert.Contains("first error", form.Get(Of TextBox)("cmdFlow").Text)
+                       End Sub)
+        Finally
+            Harness.RegisterStub()
+            File.Delete(grabber)
+        End Try
+    End Sub
+
     ''' <summary>After the stand-in's register, epgstream.net's downloader is where autoEPG looks: its configuration runs and Grabb One writes its file.</summary>
     <Fact>
     Public Sub EpgstreamDownloaderIsConfiguredAndGrabbed()
@@ -103,7 +152,7 @@ Public Class GrabberTests
         Assert.Equal("epgstream.1", XDocument.Load(Path.Combine(Harness.Dir, "RAW", "epgstream.xml")).Root.Element("channel").@id)
     End Sub
 
-    ''' <summary>A USB disk that appears raises Arrived with its drive; the drive of USBpath starts the GO! chain.</summary>
+    ''' <summary>A USB disk without a drive yet changes nothing; one that appears raises Arrived with its drive; the drive of USBpath starts the GO! chain.</summary>
     <Fact>
     Public Sub UsbDiskOfUsbPathStartsTheGrab()
         Dim root As String = Path.Combine(Path.GetTempPath(), "usb" & Guid.NewGuid.ToString("N"))
@@ -115,6 +164,13 @@ Public Class GrabberTests
             Dim form = Harness.StartBehindRegistration()
             Harness.Ui(Sub()
                            form.Get(Of CheckedListBox)("lista").Items.Add("KaZeR", True)
+                           Dim disk As New System.Management.ManagementBaseObject("Win32_DiskDrive")
+                           disk("Name") = "\\.\PHYSICALDRIVE-F:"
+                           disk("InterfaceType") = "USB"
+                           Dim creation As New System.Management.ManagementBaseObject("__InstanceCreationEvent")
+                           creation("TargetInstance") = disk
+                           form.Call("Arrived", form, New System.Management.EventArrivedEventArgs(creation))
+                           Assert.Equal("", form.Get(Of String)("details"))
                            Directory.CreateDirectory(Path.Combine(root, "E:"))
                            Assert.True(Harness.WaitFor(Function() Now.DayOfYear.ToString.Equals(Harness.GetValue("Last Load"))))
                            Assert.Equal("E:", form.Get(Of String)("details"))

@@ -6,11 +6,12 @@ Public Class StartTests
         Harness.Clean()
     End Sub
 
-    ''' <summary>An unregistered start shows the About tab alone and keeps the grabbers blocked.</summary>
+    ''' <summary>An unregistered start, also after a crashed run left its "state" mark, shows the About tab alone and keeps the grabbers blocked.</summary>
     <Fact>
     Public Sub UnregisteredStartKeepsTheOtherTabsAndTheGrabbersBlocked()
         Harness.RegisterStub()
         Harness.SetValue("grabb", "1", "KaZeR")
+        Harness.SetValue("state", "1")
         Dim form = Harness.Start()
         Harness.Ui(Sub()
                        Dim about = form.Get(Of DevComponents.DotNetBar.RibbonTabItem)("RibbonTabItem5")
@@ -80,7 +81,7 @@ Public Class StartTests
     ''' <summary>With the "debug" and "Ox64" marker files the start skips the database and the automatic grab, without an exception.</summary>
     <Fact>
     Public Sub StartsWithTheDebugAndOx64Markers()
-        Dim debug As String = Path.Combine(Harness.Dir, "debug"), ox64 As String = Harness.Dir.TrimEnd("/"c) & "Ox64"
+        Dim debug As String = Path.Combine(Harness.Dir, "debug"), ox64 As String = Path.Combine(Harness.Dir, "Ox64")
         File.WriteAllText(debug, "")
         File.WriteAllText(ox64, "")
         Try

@@ -13,26 +13,24 @@ Public Class TabsTests
         Return form.Get(Of DataGridView)("chGridd")
     End Function
 
-    Private Shared Function Column(ByVal grid As DataGridView, ByVal cell As Integer) As String()
-        Return grid.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow AndAlso r.Cells(1).Value.ToString <> "").Select(Function(r) r.Cells(cell).Value.ToString).ToArray()
-    End Function
-
     ''' <summary>
-    ''' Update fills the grid from two XMLTV files without repeating a channel; an edit with HD, logo
-    ''' and category is saved, comes back after a restart, where a click shows its category, and
-    ''' stands in EPG\MCE.xml.
+    ''' Update fills the grid's rows in turn from two XMLTV files without repeating a channel; an edit
+    ''' with HD, logo and category is saved, comes back after a restart, where a click shows its
+    ''' category, and stands in EPG\MCE.xml. With the Ox64 file in the program folder, save writes
+    ''' EPG\MCE.xml alone.
     ''' </summary>
     <Fact>
     Public Sub ChannelsAreUpdatedEditedSavedAndReloaded()
         Harness.WriteGuide(Path.Combine(Harness.Dir, "XMLTV", "A.xml"), "A")
         Harness.WriteGuide(Path.Combine(Harness.Dir, "XMLTV", "B.xml"), "B")
+        File.WriteAllText(Path.Combine(Harness.Dir, "XMLTV", "B.xml"), File.ReadAllText(Path.Combine(Harness.Dir, "XMLTV", "B.xml")).Replace("id=""B1""", "id=""A1"""))
         Dim form = Harness.StartBehindRegistration()
         Harness.Ui(Sub()
                        form.Get(Of CheckedListBox)("XMLfiles").Items.AddRange({"A", "B"})
                        Grid(form)
                        form.Call("ButtonItem16_Click", form, EventArgs.Empty)
                        form.Call("ButtonItem16_Click", form, EventArgs.Empty)
-                       Assert.Equal({"A1", "A2", "B1", "B2"}, Column(Grid(form), 2))
+                       Assert.Equal({"A1", "A2", "B2", ""}, Enumerable.Range(0, 4).Select(Function(r) Grid(form).Rows(r).Cells(2).Value.ToString).ToArray())
                        Assert.Equal("http://localhost/A1.png", Grid(form).Rows(0).Cells(4).Value)
                        Grid(form).CurrentCell = Grid(form).Rows(1).Cells(1)
                        form.Call("chGridd_CellClick", Grid(form), New DataGridViewCellEventArgs(1, 1))
@@ -55,6 +53,19 @@ Public Class TabsTests
                        form.Call("chGridd_CellClick", Grid(form), New DataGridViewCellEventArgs(1, 1))
                        Assert.Equal(2, form.Get(Of ComboBoxItem)("ComboBoxItem3").SelectedIndex)
                    End Sub)
+        Dim database As String = File.ReadAllText(Path.Combine(Harness.Dir, "Channels.accdb"))
+        File.WriteAllText(Path.Combine(Harness.Dir, "Ox64"), "")
+        Try
+            Harness.Ui(Sub()
+                           form.Get(Of ComboBoxItem)("ComboBoxItem3").SelectedIndex = 3
+                           form.Call("ButtonItem20_Click", form, EventArgs.Empty)
+                           form.Call("ButtonItem24_Click", form, EventArgs.Empty)
+                       End Sub)
+        Finally
+            File.Delete(Path.Combine(Harness.Dir, "Ox64"))
+        End Try
+        Assert.Equal(database, File.ReadAllText(Path.Combine(Harness.Dir, "Channels.accdb")))
+        Assert.NotEqual("Family/Kids", XDocument.Load(Path.Combine(Harness.Dir, "EPG", "MCE.xml")).Root.Elements("Channel").Single(Function(c) c.@cid = "A2").@CAT)
     End Sub
 
     ''' <summary>The categories tab lists a file's channels; a category button gives the chosen one its category, a double click takes it off.</summary>

@@ -46,10 +46,10 @@ Partial Public Class frmMain
             ' the stream, but writes no finish line and no "%" marker. Only the end of standard
             ' output is reported.
             Do While sLine.Length >= 0
-                sLine = m_Process.StandardError.ReadLine()
                 If sLine.Length > 0 Then
                     AddText(sLine)
                 End If
+                sLine = m_Process.StandardError.ReadLine()
             Loop
         Catch
 
@@ -57,10 +57,12 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub AddText(ByVal Text As String)
-        m_TextToAdd = Text
-        ' Invoke waits until the UI thread has run AddTextToTextBox, so m_TextToAdd is read before
-        ' this reader thread can set the next line.
-        Me.Invoke(New Windows.Forms.MethodInvoker(AddressOf AddTextToTextBox))
+        ' m_TextToAdd is set on the UI thread, right before AddTextToTextBox reads it, so the two
+        ' reader threads can't overwrite each other's line.
+        Me.Invoke(New Windows.Forms.MethodInvoker(Sub()
+                                                      m_TextToAdd = Text
+                                                      AddTextToTextBox()
+                                                  End Sub))
     End Sub
 
     Private Sub AddTextToTextBox()
@@ -239,14 +241,14 @@ Partial Public Class frmMain
         kazer_help.Visible = False
         Button4.Visible = False
         PictureBox1.Visible = False
-        ' ReadAllText throws if the file does not exist, leaving the edit box empty.
-        editBox.Text = My.Computer.FileSystem.ReadAllText("C:\ProgramData\TVxb\ini\TVxb.ini")
+        ' A missing ini leaves the edit box empty.
+        If My.Computer.FileSystem.FileExists("C:\ProgramData\TVxb\ini\TVxb.ini") Then editBox.Text = My.Computer.FileSystem.ReadAllText("C:\ProgramData\TVxb\ini\TVxb.ini")
     End Sub
 
     Private Sub tvxb_save()
-        ' DeleteFile throws if the file is absent. Between the delete and the write the file does
-        ' not exist, so a failed write leaves it missing.
-        My.Computer.FileSystem.DeleteFile("C:\ProgramData\TVxb\ini\TVxb.ini")
+        ' Between the delete and the write the file does not exist, so a failed write leaves it
+        ' missing.
+        If My.Computer.FileSystem.FileExists("C:\ProgramData\TVxb\ini\TVxb.ini") Then My.Computer.FileSystem.DeleteFile("C:\ProgramData\TVxb\ini\TVxb.ini")
         My.Computer.FileSystem.WriteAllText("C:\ProgramData\TVxb\ini\TVxb.ini", editBox.Text, False)
     End Sub
 

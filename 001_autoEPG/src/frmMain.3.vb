@@ -195,16 +195,16 @@ Partial Public Class frmMain
                     chGridd.Rows(im).Cells(4).Value = HD
                     chGridd.Rows(im).Cells(1).Value = chNode.GetChildContent("display-name")
                     chGridd.Rows(im).Cells(2).Value = chNode.GetAttrValue("id")
+                    im = im + 1
                 End If
 nex:
 5:
                 epgX = epgX.NextSibling
                 chNode = chNode.NextSibling
 
-                im = im + 1
                 ' The row count is capped at 1000. That is also the number of rows do_ChannelsXML
                 ' exports, and leaving here skips the "100%" label.
-                If im > 1000 Then Exit Sub
+                If im > 999 Then Exit Sub
 
 
             Loop
@@ -270,7 +270,7 @@ dalje:
     Private Sub ButtonItem24_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem24.Click
         ' The database update is skipped when the marker file exists. The XML export runs in both
         ' cases.
-        If My.Computer.FileSystem.FileExists(Application.StartupPath & "Ox64") Then
+        If My.Computer.FileSystem.FileExists(Application.StartupPath & "\Ox64") Then
         Else
             CHTableAdapter.Update(ChannelsDataSet2.CH)
         End If
@@ -282,8 +282,11 @@ dalje:
         Dim Img As Image
         Dim req As System.Net.HttpWebRequest = System.Net.WebRequest.Create(url)
         Dim res As System.Net.HttpWebResponse = req.GetResponse
-        Img = Image.FromStream(res.GetResponseStream)
-        res.Close()
+        Try
+            Img = Image.FromStream(res.GetResponseStream)
+        Finally
+            res.Close()
+        End Try
         logoBox.Image = Img
     End Sub
     Private Sub chGridd_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles chGridd.CellClick
@@ -460,6 +463,7 @@ dalje:
             success = ftp.ChangeRemoteDir((My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\autoEPG\", "ftpDIR", "nothing")))
             If (success <> True) Then
                 MsgBox(ftp.LastErrorText)
+                ftp.Disconnect()
                 Exit Sub
             End If
         End If
@@ -470,6 +474,7 @@ dalje:
         success = ftp.PutFile(LocalFilename, RemoteFilename)
         If (success <> True) Then
             MsgBox(ftp.LastErrorText)
+            ftp.Disconnect()
             Exit Sub
         End If
 
@@ -510,6 +515,7 @@ dalje:
             success = ftp.ChangeRemoteDir((My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\autoEPG\", "ftpDIR", "nothing")))
             If (success <> True) Then
                 MsgBox(ftp.LastErrorText)
+                ftp.Disconnect()
                 Exit Sub
             End If
         End If
@@ -521,6 +527,7 @@ dalje:
         success = ftp.GetFile(RemoteFilename, LocalFilename)
         If (success <> True) Then
             MsgBox(ftp.LastErrorText)
+            ftp.Disconnect()
             Exit Sub
         End If
 
@@ -559,6 +566,7 @@ dalje:
         success = ftp.ChangeRemoteDir("XMLTV")
         If (success <> True) Then
             MsgBox(ftp.LastErrorText)
+            ftp.Disconnect()
             Exit Sub
         End If
 
@@ -615,7 +623,7 @@ dalje:
     Private Function GetDriveLetterFromDisk(ByVal Name As String) As String
         ' Backslashes are doubled because the device ID sits inside a WQL string literal.
         Name = Replace(Name, "\", "\\")
-        Dim MyDrive As String
+        Dim MyDrive As String = ""
         ' Walks from the disk to its partitions and from each partition to its logical disks. The
         ' result joins the letters with commas, for example "E:" or "E:,F:".
         Dim q As ObjectQuery = New ObjectQuery("ASSOCIATORS OF {Win32_DiskDrive.DeviceID=""" & Name & """} WHERE AssocClass = Win32_DiskDriveToDiskPartition")
@@ -647,9 +655,9 @@ dalje:
                 Exit Sub
             End If
 
-            ' Only the drive letter part of USBpath is compared. For example, "E:\EPG" becomes
-            ' "E:", so only that drive triggers GrabbEm.
-            If details = Mid(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\autoEPG\", "USBpath", Nothing), 1, 2) Then
+            ' Only the drive letter part of USBpath is compared, with each drive of the disk. For
+            ' example, "E:\EPG" becomes "E:", so only a disk with that drive triggers GrabbEm.
+            If details.Split(","c).Contains(Mid(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\autoEPG\", "USBpath", Nothing), 1, 2)) Then
                 GrabbEm()
             End If
         End If

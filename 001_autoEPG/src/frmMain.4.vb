@@ -14,7 +14,7 @@ Partial Public Class frmMain
     Private m_ErrorThread As Thread
     Private Prio As ThreadPriority
 
-    Private Declare Sub Sleep Lib "kernel32" (ByVal dwMilliseconds As Long)
+    Private Declare Sub Sleep Lib "kernel32" (ByVal dwMilliseconds As Integer)
 
     Friend WithEvents ToolStripMenuItem3 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripMenuItem4 As System.Windows.Forms.ToolStripMenuItem
@@ -301,8 +301,8 @@ Partial Public Class frmMain
     ''' XMLTV without its .xml extension.
     ''' </summary>
     Private Sub zipIT()
-        ' Errors are ignored from here on. This includes the delete failing when no earlier
-        ' archive exists on the USB path.
+        ' Exceptions are ignored from here on. This includes the delete failing when no earlier
+        ' archive exists on the USB path. A failed write of the archive is reported.
         On Error Resume Next
         My.Computer.FileSystem.DeleteFile(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\autoEPG\", "USBpath", Nothing) & "\autoEPG.zip")
 
@@ -320,7 +320,10 @@ Partial Public Class frmMain
         For i = 0 To XMLfiles.Items.Count - 1
             zip.AppendFiles(Application.StartupPath & "\XMLTV\" & XMLfiles.Items(i).ToString & ".xml", True)
         Next
-        zip.WriteZipAndClose()
+        success = zip.WriteZipAndClose()
+        If (success = False) Then
+            MsgBox(zip.LastErrorText)
+        End If
         On Error GoTo L0
 L0:
 10:
@@ -341,7 +344,10 @@ L0:
             Exit Sub
         End If
         success = zip.OpenZip(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\autoEPG\", "USBpath", Nothing) & "\autoEPG.zip")
-
+        If (success = False) Then
+            MsgBox(zip.LastErrorText)
+            Exit Sub
+        End If
 
         zip.Unzip(Application.StartupPath & "\XMLTV")
     End Sub
@@ -360,14 +366,12 @@ L0:
         MCEpath = ""
 
         If My.Computer.FileSystem.FileExists("C:\Program Files\TVxb\bin\tvxb.exe") Then
-            MCEpath = My.Computer.FileSystem.SpecialDirectories.ProgramFiles & "\TVxb\bin\tvxb.exe"
+            MCEpath = "C:\Program Files\TVxb\bin\tvxb.exe"
             My.Computer.FileSystem.CopyFile("C:\ProgramData\TVxb\ini\TVxb.ini", Application.StartupPath & "\conf\tvxb.ini", True)
             Sleep(1000)
             My.Computer.FileSystem.CopyFile(Application.StartupPath & "\conf\tvxb.mxf", "C:\ProgramData\TVxb\ini\TVxb.ini", True)
-        End If
-
-        If My.Computer.FileSystem.FileExists("C:\Program Files (x86)\TVxb\bin\tvxb.exe") Then
-            MCEpath = My.Computer.FileSystem.SpecialDirectories.ProgramFiles & " (x86)\TVxb\bin\tvxb.exe"
+        ElseIf My.Computer.FileSystem.FileExists("C:\Program Files (x86)\TVxb\bin\tvxb.exe") Then
+            MCEpath = "C:\Program Files (x86)\TVxb\bin\tvxb.exe"
             My.Computer.FileSystem.CopyFile("C:\ProgramData\TVxb\ini\TVxb.ini", Application.StartupPath & "\conf\tvxb.ini", True)
             Sleep(1000)
             My.Computer.FileSystem.CopyFile(Application.StartupPath & "\conf\tvxb.mxf", "C:\ProgramData\TVxb\ini\TVxb.ini", True)
@@ -445,10 +449,10 @@ L0:
             xmlp2.GetChild2(i)
             tempCid = xmlp2.GetAttrValue("cid")
 
-            ' The cid is used as a regular expression over the whole file text, so this is only a
+            ' The cid is looked for as literal text in the whole file, so this is only a
             ' prefilter. The exact match is made below. The file is loaded and saved only for
             ' channels that pass it.
-            If System.Text.RegularExpressions.Regex.IsMatch(epg, tempCid) Then
+            If System.Text.RegularExpressions.Regex.IsMatch(epg, System.Text.RegularExpressions.Regex.Escape(tempCid)) Then
 
                 ' The file is reloaded for each matching channel. This picks up the changes saved
                 ' at the end of the earlier pass, so additions from several channels accumulate.
@@ -458,7 +462,7 @@ L0:
 
                 Do While node IsNot Nothing
 
-                    tempDName = node.GetAttrValue("channel").ToString 'Dname
+                    tempDName = node.GetAttrValue("channel") 'Dname
 
                     If tempDName = xmlp2.GetAttrValue("cid") Then
                         ' An empty CAT adds no category. HD is added only for the exact text
@@ -500,11 +504,11 @@ L0:
 
     ''' <summary>
     ''' get_from_DB runs first and do_ChannelsXML last. The adapter writes the dataset back only
-    ''' when the Ox64 path does not exist.
+    ''' when no Ox64 file sits in the startup folder.
     ''' </summary>
     Private Sub ButtonItem10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem10.Click
         get_from_DB()
-        If My.Computer.FileSystem.FileExists(Application.StartupPath & "Ox64") Then
+        If My.Computer.FileSystem.FileExists(Application.StartupPath & "\Ox64") Then
 
         Else
             Me.CHTableAdapter.Update(Me.ChannelsDataSet2.CH)

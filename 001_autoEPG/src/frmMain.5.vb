@@ -39,7 +39,8 @@ Partial Public Class frmMain
         Afinity()
         dropXML.AllowDrop = True
         logoBox.AllowDrop = True
-        If My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\autoEPG\", "state", Nothing) = 1 Then
+        ' A mark left by a crashed run counts only while another copy of the program runs.
+        If My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\autoEPG\", "state", Nothing) = 1 AndAlso Process.GetProcessesByName(Process.GetCurrentProcess.ProcessName).Length > 1 Then
             Me.Close()
             End
         Else
@@ -49,11 +50,10 @@ Partial Public Class frmMain
         ribbonTabItem1.Select()
 
         'Load main database
-        If My.Computer.FileSystem.FileExists(Application.StartupPath & "Ox64") Then
+        If My.Computer.FileSystem.FileExists(Application.StartupPath & "\Ox64") Then
 
         Else
-            ' The channel table is filled only when the path built from StartupPath and "Ox64"
-            ' does not exist.
+            ' The channel table is filled only when no "Ox64" file sits in the startup folder.
             Me.CHTableAdapter.Fill(Me.ChannelsDataSet2.CH)
         End If
         listFile = 0
@@ -247,19 +247,18 @@ Partial Public Class frmMain
                 cmdFlow.AppendText("xmltvimport=")
             End If
             For Each fi As System.IO.FileInfo In fiArr
+                ' Once XMLfiles holds four entries the loop stops, before the fifth file is added
+                ' to cmdFlow and ListBox1, and later files are never read.
+                If XMLfiles.Items.Count > 3 Then
+                    XMLfiles.BackColor = Color.Red
+                    Exit For
+                End If
                 Dim Velicina As Double = Math.Round(fi.Length / 1024)
                 kolieS = Velicina.ToString
                 cmdFlow.AppendText(fi.FullName & ",")
                 ' Mid with length minus 4 drops the ".xml" extension, so "BBC.xml" is listed as
                 ' "BBC". That name is also the value name under the translate key.
                 ListBox1.Items.Add((Mid(fi.Name, 1, Len(fi.Name) - 4)))
-                ' Once XMLfiles holds four entries the loop stops. The fifth file has already been
-                ' added to cmdFlow and ListBox1 but not to XMLfiles, and later files are never
-                ' read.
-                If XMLfiles.Items.Count > 3 Then
-                    XMLfiles.BackColor = Color.Red
-                    Exit For
-                End If
                 If My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\autoEPG\translate\", Mid(fi.Name, 1, Len(fi.Name) - 4), Nothing) = "1" Then
                     XMLfiles.Items.Add((Mid(fi.Name, 1, Len(fi.Name) - 4)), CheckState.Checked)
                     ComboBoxItem4.Items.Add((Mid(fi.Name, 1, Len(fi.Name) - 4)))

@@ -893,13 +893,13 @@ Partial Public Class frmMain
         '
         'ToolStripComboBox3
         '
-        Me.ToolStripComboBox3.Items.AddRange(New Object() {"Client", "Server", "Client", "Server"})
+        Me.ToolStripComboBox3.Items.AddRange(New Object() {"Client", "Server"})
         Me.ToolStripComboBox3.Name = "ToolStripComboBox3"
         Me.ToolStripComboBox3.Size = New System.Drawing.Size(121, 23)
         '
         'ToolStripComboBox4
         '
-        Me.ToolStripComboBox4.Items.AddRange(New Object() {"FTP mode", "USB mode", "onUSB mode", "FTP mode", "USB mode", "onUSB mode"})
+        Me.ToolStripComboBox4.Items.AddRange(New Object() {"FTP mode", "USB mode", "onUSB mode"})
         Me.ToolStripComboBox4.Name = "ToolStripComboBox4"
         Me.ToolStripComboBox4.Size = New System.Drawing.Size(121, 23)
         '

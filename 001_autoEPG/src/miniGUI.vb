@@ -2,7 +2,7 @@ Public Class miniGUI
 
     Private Sub mini_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
 
-        MsgBox(Keys.KeyCode)
+        MsgBox(e.KeyChar)
 
     End Sub
 
@@ -14,8 +14,8 @@ Public Class miniGUI
         Me.ShowInTaskbar = False
         ' Pin the window to the bottom-right of the working area, which leaves out the taskbar.
         ' With a 1920x1040 working area and this 488x52 form, Top is 988 and Left is 1432.
-        Top = Screen.PrimaryScreen.WorkingArea.Height - Me.Height
-        Left = Screen.PrimaryScreen.WorkingArea.Width - Me.Width
+        Top = Screen.PrimaryScreen.WorkingArea.Bottom - Me.Height
+        Left = Screen.PrimaryScreen.WorkingArea.Right - Me.Width
 
     End Sub
 
