@@ -21,10 +21,7 @@ Public Class GrabberTests
         Dim form = Harness.StartBehindRegistration()
         Harness.Ui(Sub()
                        Dim lista = form.Get(Of CheckedListBox)("lista"), config = form.Get(Of CheckedListBox)("config")
-                       form.Get(Of ComboBoxItem)("lannG").Items.Add("German")
-                       form.Get(Of ComboBoxItem)("lannG").SelectedIndex = 0
-                       form.Get(Of ComboBoxItem)("dennovi").Items.Add("1")
-                       form.Get(Of ComboBoxItem)("dennovi").SelectedIndex = 0
+                       Harness.ChooseLanguageAndDays(form, "1")
                        lista.Items.Add("Spain", True)
                        lista.Items.Add("KaZeR", False)
                        form.Get(Of RibbonTabItem)("ribbonTabItem1").Select()
@@ -57,10 +54,7 @@ Public Class GrabberTests
         Try
             Dim form = Harness.StartBehindRegistration()
             Harness.Ui(Sub()
-                           form.Get(Of ComboBoxItem)("lannG").Items.Add("German")
-                           form.Get(Of ComboBoxItem)("lannG").SelectedIndex = 0
-                           form.Get(Of ComboBoxItem)("dennovi").Items.Add("1")
-                           form.Get(Of ComboBoxItem)("dennovi").SelectedIndex = 0
+                           Harness.ChooseLanguageAndDays(form, "1")
                            form.Get(Of CheckedListBox)("lista").Items.Add("TVxB", True)
                            form.Get(Of CheckedListBox)("lista").SelectedIndex = 0
                            Assert.Equal("", form.Get(Of TextBox)("editBox").Text)

@@ -120,6 +120,14 @@ Public Class Harness
         Return form
     End Function
 
+    ''' <summary>Fills and selects the translation language and the days to grab, as a registered start does; Save stores both.</summary>
+    Public Shared Sub ChooseLanguageAndDays(ByVal form As autoEPG.frmMain, ByVal days As String)
+        form.Get(Of DevComponents.DotNetBar.ComboBoxItem)("lannG").Items.Add("German")
+        form.Get(Of DevComponents.DotNetBar.ComboBoxItem)("lannG").SelectedIndex = 0
+        form.Get(Of DevComponents.DotNetBar.ComboBoxItem)("dennovi").Items.Add(days)
+        form.Get(Of DevComponents.DotNetBar.ComboBoxItem)("dennovi").SelectedIndex = 0
+    End Sub
+
     ''' <summary>The stand-in program and its record of calls.</summary>
     Public Shared ReadOnly Property HostStub As String = IO.Path.GetFullPath(IO.Path.Combine(Dir, "..", "..", "..", "..", "stubs", "Programs", "bin", "Debug", "net48", "hoststub.exe"))
 

@@ -53,8 +53,8 @@ Public Class TabsTests
                        form.Call("chGridd_CellClick", Grid(form), New DataGridViewCellEventArgs(1, 1))
                        Assert.Equal(2, form.Get(Of ComboBoxItem)("ComboBoxItem3").SelectedIndex)
                    End Sub)
-        Dim database As String = File.ReadAllText(Path.Combine(Harness.Dir, "Channels.accdb"))
-        File.WriteAllText(Path.Combine(Harness.Dir, "Ox64"), "")
+        Dim database As String = File.ReadAllText(Path.Combine(Harness.Dir, "Channels.accdb")), ox64 As String = Path.Combine(Harness.Dir, "Ox64")
+        File.WriteAllText(ox64, "")
         Try
             Harness.Ui(Sub()
                            form.Get(Of ComboBoxItem)("ComboBoxItem3").SelectedIndex = 3
@@ -62,7 +62,7 @@ Public Class TabsTests
                            form.Call("ButtonItem24_Click", form, EventArgs.Empty)
                        End Sub)
         Finally
-            File.Delete(Path.Combine(Harness.Dir, "Ox64"))
+            File.Delete(ox64)
         End Try
         Assert.Equal(database, File.ReadAllText(Path.Combine(Harness.Dir, "Channels.accdb")))
         Assert.NotEqual("Family/Kids", XDocument.Load(Path.Combine(Harness.Dir, "EPG", "MCE.xml")).Root.Elements("Channel").Single(Function(c) c.@cid = "A2").@CAT)

@@ -97,10 +97,7 @@ Public Class WindowTests
     Public Sub SaveKeepsPerformanceAndSettings()
         Dim form = Harness.StartBehindRegistration()
         Harness.Ui(Sub()
-                       form.Get(Of ComboBoxItem)("lannG").Items.Add("German")
-                       form.Get(Of ComboBoxItem)("lannG").SelectedIndex = 0
-                       form.Get(Of ComboBoxItem)("dennovi").Items.Add("2")
-                       form.Get(Of ComboBoxItem)("dennovi").SelectedIndex = 0
+                       Harness.ChooseLanguageAndDays(form, "2")
                        form.Get(Of SliderItem)("prioSlider").Value = 5
                        Assert.Equal("Highest", form.Get(Of LabelItem)("LabelItem29").Text)
                        Assert.Equal(Threading.ThreadPriority.Highest, form.Get(Of Threading.ThreadPriority)("Prio"))
