@@ -2,7 +2,6 @@ Imports System.ComponentModel
 Imports System.Data.SqlClient
 Imports System.Management
 Imports System.Text.RegularExpressions
-Imports autoEPG.setupForm
 Partial Public Class frmMain
     Inherits DevComponents.DotNetBar.Office2007RibbonForm
 

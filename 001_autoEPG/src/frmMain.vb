@@ -13,17 +13,7 @@ Partial Public Class frmMain
 
     Private Sub frmMain_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         iKona.Visible = False
-        Dim A(7) As CheckBoxItem
-        A(0) = CPU_1
-        A(1) = CPU_2
-        A(2) = CPU_3
-        A(3) = CPU_4
-        A(4) = CPU_5
-        A(5) = CPU_6
-        A(6) = CPU_7
-        A(7) = CPU_8
-        Dim CPU() As CheckBoxItem
-        CPU = A
+        Dim CPU() As CheckBoxItem = {CPU_1, CPU_2, CPU_3, CPU_4, CPU_5, CPU_6, CPU_7, CPU_8}
         ' Only as many boxes as there are cores are shown, capped at the eight that exist.
         For cpuValue = 0 To Math.Min(Environment.ProcessorCount, CPU.Length) - 1
             CPU(cpuValue).Visible = True
@@ -120,9 +110,9 @@ Partial Public Class frmMain
         End If
         'Adding List Of Grabbed Channels 
         Dim l As Int32 = 1
-    ' Reads XMLTV_1, XMLTV_2 and so on until the first missing or empty value. A gap in the
-    ' numbering ends the list there.
-    KOLIKUss:   While Val(Len(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\autoEPG\", "XMLTV_" & l, Nothing))) > 0
+        ' Reads XMLTV_1, XMLTV_2 and so on until the first missing or empty value. A gap in the
+        ' numbering ends the list there.
+        While Len(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\autoEPG\", "XMLTV_" & l, Nothing)) > 0
             Dim chan As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\autoEPG\", "XMLTV_" & l, Nothing)
             If My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\autoEPG\" & chan & "\", "grabb", Nothing) = "1" Then
                 lista.Items.Add(chan, CheckState.Checked)
@@ -130,7 +120,6 @@ Partial Public Class frmMain
                 lista.Items.Add(chan, CheckState.Unchecked)
             End If
             l += 1
-            GoTo KOLIKUss
         End While
 
         'Adding DigiGuide TV Guide
@@ -226,7 +215,6 @@ Partial Public Class frmMain
         ' index becomes -1 and nothing is selected.
         dennovi.SelectedIndex = Val(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\autoEPG\", "days", Nothing)) - 1
         ''''''''create xml FILEWRITE filenames and size
-        Dim kolieS As String = ""
         Dim di As New IO.DirectoryInfo(Application.StartupPath & "\RAW\")
         Dim fiArr As IO.FileInfo() = di.GetFiles("*.xml")
         ' In own-inject mode the RAW files are also written into conf\tvxb.mxf as a
@@ -253,8 +241,6 @@ Partial Public Class frmMain
                     XMLfiles.BackColor = Color.Red
                     Exit For
                 End If
-                Dim Velicina As Double = Math.Round(fi.Length / 1024)
-                kolieS = Velicina.ToString
                 cmdFlow.AppendText(fi.FullName & ",")
                 ' Mid with length minus 4 drops the ".xml" extension, so "BBC.xml" is listed as
                 ' "BBC". That name is also the value name under the translate key.

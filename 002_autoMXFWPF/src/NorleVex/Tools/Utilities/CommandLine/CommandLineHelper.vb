@@ -48,13 +48,11 @@ Namespace NorleVex.Tools.Utilities.CommandLine
 
             ' Create the AsyncCallbacks BEFORE calling BeginInvoke on the operation 
             ' so that you get any callbacks. 
-            ' RFN 3
             Dim readStandardOutputString As New StringDelegate(AddressOf cmdLineProcess.StandardOutput.ReadToEnd)
             ' Both streams are read at once on pool threads. Reading one to the end while the
             ' child blocks writing a full buffer on the other would hang both processes.
             Dim readStandardErrorString As New StringDelegate(AddressOf cmdLineProcess.StandardError.ReadToEnd)
 
-            ' RFN 4
             Dim readOutputResult As IAsyncResult = readStandardOutputString.BeginInvoke(Nothing, Nothing)
             Dim readErrorResult As IAsyncResult = readStandardErrorString.BeginInvoke(Nothing, Nothing)
 
@@ -70,7 +68,6 @@ Namespace NorleVex.Tools.Utilities.CommandLine
                     Threading.Thread.Sleep(10)
                 End While
             Else
-                ' RFN 5
                 Dim waitHandles(1) As Threading.WaitHandle
                 waitHandles(0) = readOutputResult.AsyncWaitHandle
                 waitHandles(1) = readErrorResult.AsyncWaitHandle
@@ -79,7 +76,6 @@ Namespace NorleVex.Tools.Utilities.CommandLine
                 End If
             End If
 
-            ' RFN 6 
             ' Now that we are done waiting...
             output = readStandardOutputString.EndInvoke(readOutputResult)
             errorMessage = readStandardErrorString.EndInvoke(readErrorResult)
