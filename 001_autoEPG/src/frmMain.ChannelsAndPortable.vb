@@ -21,9 +21,9 @@ Partial Public Class frmMain
     Private Sub XMLShift(ByVal FName As String, ByVal Xfil As String)
 
         Dim timeOFF As String
-        Dim nVar As String
-        Dim pnova As String
-        Dim prr As System.Text.RegularExpressions.RegexOptions = RegexOptions.None
+        Dim replacement As String
+        Dim pattern As String
+        Dim options As System.Text.RegularExpressions.RegexOptions = RegexOptions.None
 
         ' A missing registry value reads as Nothing, which compares equal to "", so a file with no
         ' configured shift is left untouched.
@@ -32,23 +32,22 @@ Partial Public Class frmMain
         End If
         timeOFF = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\autoEPG\timeShift", Xfil, Nothing)
 
-        pnova = ""
+        pattern = ""
         ' Negative offsets are tried first because the pattern "0100"" also matches inside
         ' "-0100"". Checking -1 first stops a negative offset from being read as a positive one.
         For i As Integer = -3 To 3
             ' The trailing quote anchors the match to the end of an attribute value, so digits
             ' elsewhere in the guide are not hit.
-            If i = -3 Then pnova = "-0300"""
-            If i = -2 Then pnova = "-0200"""
-            If i = -1 Then pnova = "-0100"""
-            If i = 0 Then pnova = "0000"""
-            If i = 1 Then pnova = "0100"""
-            If i = 2 Then pnova = "0200"""
-            If i = 3 Then pnova = "0300"""
+            If i = -3 Then pattern = "-0300"""
+            If i = -2 Then pattern = "-0200"""
+            If i = -1 Then pattern = "-0100"""
+            If i = 0 Then pattern = "0000"""
+            If i = 1 Then pattern = "0100"""
+            If i = 2 Then pattern = "0200"""
+            If i = 3 Then pattern = "0300"""
 
-            nVar = ""
-            prr = RegexOptions.IgnoreCase
-            Dim epg1 As New Regex(pnova, prr)
+            replacement = ""
+            options = RegexOptions.IgnoreCase
             If FName = "" Then
                 Continue For
             End If
@@ -57,15 +56,13 @@ Partial Public Class frmMain
             End If
             Dim r As IO.StreamReader
             Dim s As String
-            Dim s2 As String
-            Dim ff As Integer = 0
+            Dim found As Integer = 0
             r = IO.File.OpenText(FName)
             s = r.ReadToEnd()
-            s2 = s
             r.Close()
             r.Dispose()
-            If Regex.IsMatch(s, pnova, prr) Then
-                ff = 1
+            If Regex.IsMatch(s, pattern, options) Then
+                found = 1
                 ' New hours = found offset + stored shift - 3. For example, a file at +0100 with a
                 ' stored shift of 4 gives 1 + 4 - 3 = 2, so "0100"" becomes "0200"".
                 timeOFF = (i + timeOFF) - 3
@@ -73,8 +70,8 @@ Partial Public Class frmMain
                 If i < 0 Then
                     If timeOFF < 0 Then
                         timeOFF = -timeOFF
-                        nVar = "-0" & timeOFF & "00"""
-                    Else : nVar = "0" & timeOFF & "00"""
+                        replacement = "-0" & timeOFF & "00"""
+                    Else : replacement = "0" & timeOFF & "00"""
                     End If
                 End If
 
@@ -82,16 +79,16 @@ Partial Public Class frmMain
                 If i > -1 Then
                     If timeOFF < 0 Then
                         timeOFF = -timeOFF
-                        nVar = "-0" & timeOFF & "00"""
-                    Else : nVar = "0" & timeOFF & "00"""
+                        replacement = "-0" & timeOFF & "00"""
+                    Else : replacement = "0" & timeOFF & "00"""
                     End If
                 End If
                 ' Every occurrence is replaced. The positive patterns carry no sign, so a leading
                 ' "+" stays in place in front of the new digits.
-                s = Regex.Replace(s, pnova, nVar, prr)
+                s = Regex.Replace(s, pattern, replacement, options)
 
             End If
-            If ff = 1 Then
+            If found = 1 Then
                 ' Setting only Archive clears ReadOnly and Hidden, so the StreamWriter below can
                 ' overwrite the file.
                 File.SetAttributes(FName, FileAttributes.Archive)
@@ -127,16 +124,16 @@ Partial Public Class frmMain
     ''' </summary>
     Private Sub get_from_DB()
 
-        Dim HD As String
+        Dim logo As String
         Dim chid As String
         Dim prev As String
         Dim i As Integer
         Dim j As Integer
-        Dim im As Integer = 0
+        Dim row As Integer = 0
         ' Counts the filled rows by name. The first empty name marks where new channels are
         ' written.
-        Do While Len(chGridd.Rows(im).Cells(1).Value.ToString) > 0
-            im = im + 1
+        Do While Len(chGridd.Rows(row).Cells(1).Value.ToString) > 0
+            row = row + 1
         Loop
         postoprog.Visible = True
         posto.Text = ""
@@ -149,13 +146,13 @@ Partial Public Class frmMain
         Dim chNode As Chilkat.Xml
 
         For x = 0 To XMLfiles.Items.Count - 1
-            For j = 2 To im + 1
+            For j = 2 To row + 1
                 Try
 
-                    prev = chGridd.Rows(im - 1).Cells(2).Value
+                    prev = chGridd.Rows(row - 1).Cells(2).Value
                 Catch ex As Exception
                     prev = ""
-                    im = im - 1
+                    row = row - 1
                 End Try
             Next
             postoprog.Value = postoprog.Value + 1
@@ -175,9 +172,9 @@ Partial Public Class frmMain
                     Exit Do
 
                 Else
-                    ' A channel whose id already appears in rows 0 to im is skipped, which keeps
+                    ' A channel whose id already appears in rows 0 to row is skipped, which keeps
                     ' ids unique in the grid.
-                    For i = 0 To im
+                    For i = 0 To row
                         chid = chGridd.Rows(i).Cells(2).Value.ToString
                         If chid = chNode.GetAttrValue("id") Then
                             GoTo nex
@@ -187,29 +184,27 @@ Partial Public Class frmMain
                     ' A channel without an icon makes FindChild fail, so the logo cell is left
                     ' blank.
                     Try
-                        HD = epgX.FindChild("icon").GetAttrValue("src")
+                        logo = epgX.FindChild("icon").GetAttrValue("src")
                     Catch ex As Exception
-                        HD = ""
+                        logo = ""
                     End Try
 
-                    chGridd.Rows(im).Cells(4).Value = HD
-                    chGridd.Rows(im).Cells(1).Value = chNode.GetChildContent("display-name")
-                    chGridd.Rows(im).Cells(2).Value = chNode.GetAttrValue("id")
-                    im = im + 1
+                    chGridd.Rows(row).Cells(4).Value = logo
+                    chGridd.Rows(row).Cells(1).Value = chNode.GetChildContent("display-name")
+                    chGridd.Rows(row).Cells(2).Value = chNode.GetAttrValue("id")
+                    row = row + 1
                 End If
 nex:
-5:
                 epgX = epgX.NextSibling
                 chNode = chNode.NextSibling
 
                 ' The row count is capped at 1000. That is also the number of rows do_ChannelsXML
                 ' exports, and leaving here skips the "100%" label.
-                If im > 999 Then Exit Sub
+                If row > 999 Then Exit Sub
 
 
             Loop
 
-10:
         Next
 
         posto.Text = "100%"
@@ -227,16 +222,16 @@ nex:
         postoprog.Maximum = 1000
         Dim row As Integer
         Dim cHname As String
-        Dim XX As New Chilkat.Xml
-        XX.Tag = "Channels"
+        Dim xml As New Chilkat.Xml
+        xml.Tag = "Channels"
         Dim i As Integer = 0
         For row = 0 To 999
             Try
                 cHname = chGridd.Rows(row).Cells(1).Value
 
-                ' XX moves onto the new child, so the attributes below go on that Channel.
+                ' xml moves onto the new child, so the attributes below go on that Channel.
                 ' GetParent2 moves it back to the root for the next row.
-                XX = XX.NewChild("Channel", "")
+                xml = xml.NewChild("Channel", "")
 
             Catch ex As Exception
                 cHname = ""
@@ -246,25 +241,23 @@ nex:
                 GoTo dalje
             End Try
 
-            XX.AddAttribute("id", i)
-            XX.AddAttribute("cid", chGridd.Rows(row).Cells(2).Value)
-            XX.AddAttribute("name", chGridd.Rows(row).Cells(1).Value)
-            XX.AddAttribute("logo", chGridd.Rows(row).Cells(4).Value)
-            XX.AddAttribute("HD", chGridd.Rows(row).Cells(3).Value)
-            XX.AddAttribute("CAT", chGridd.Rows(row).Cells(5).Value.ToString)
+            xml.AddAttribute("id", i)
+            xml.AddAttribute("cid", chGridd.Rows(row).Cells(2).Value)
+            xml.AddAttribute("name", chGridd.Rows(row).Cells(1).Value)
+            xml.AddAttribute("logo", chGridd.Rows(row).Cells(4).Value)
+            xml.AddAttribute("HD", chGridd.Rows(row).Cells(3).Value)
+            xml.AddAttribute("CAT", chGridd.Rows(row).Cells(5).Value.ToString)
 dalje:
-5:
-            XX.GetParent2()
+            xml.GetParent2()
 
             i = i + 1
             postoprog.Value = postoprog.Value + 1
             postoprog.Refresh()
-10:
         Next
         ' Returns to the root so that SaveXml writes the whole document and not the last Channel.
-        XX.GetRoot2()
-        XX.Encoding = "utf-8"
-        XX.SaveXml(Application.StartupPath & "\EPG\MCE.xml")
+        xml.GetRoot2()
+        xml.Encoding = "utf-8"
+        xml.SaveXml(Application.StartupPath & "\EPG\MCE.xml")
         postoprog.Value = postoprog.Maximum
     End Sub
     Private Sub ButtonItem24_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem24.Click
@@ -412,19 +405,17 @@ dalje:
     ''' </summary>
     Private Sub PortableMode(ByVal startna As String, ByVal destinacija As String)
 
-        Dim drs As String
+        Dim source As String
         Dim flName As String
         Dim dest As String
         If IO.Directory.Exists(startna) Then
-            For Each drs In IO.Directory.GetFiles(startna)
-                If IO.File.Exists(drs) Then
-                    flName = String.Empty
-                    flName = IO.Path.GetFileName(drs)
-                    dest = String.Empty
+            For Each source In IO.Directory.GetFiles(startna)
+                If IO.File.Exists(source) Then
+                    flName = IO.Path.GetFileName(source)
                     dest = destinacija & flName
-                    IO.File.Copy(drs, dest, True)
+                    IO.File.Copy(source, dest, True)
                 End If
-            Next drs
+            Next source
         End If
     End Sub
 
@@ -433,8 +424,6 @@ dalje:
         Dim ftp As New Chilkat.Ftp2
 
         Dim success As Boolean
-        Dim RemoteFilename As String
-        Dim LocalFilename As String
 
         success = ftp.UnlockComponent("YOUR_CHILKAT_UNLOCK_CODE")
         If (success <> True) Then
@@ -468,10 +457,7 @@ dalje:
             End If
         End If
 
-        LocalFilename = ftpLocal
-        RemoteFilename = ftpREMOTE
-
-        success = ftp.PutFile(LocalFilename, RemoteFilename)
+        success = ftp.PutFile(ftpLocal, ftpREMOTE)
         If (success <> True) Then
             MsgBox(ftp.LastErrorText)
             ftp.Disconnect()
@@ -486,8 +472,6 @@ dalje:
         ftp.Disconnect()
 
         Dim success As Boolean
-        Dim RemoteFilename As String
-        Dim LocalFilename As String
 
         success = ftp.UnlockComponent("YOUR_CHILKAT_UNLOCK_CODE")
         If (success <> True) Then
@@ -521,10 +505,7 @@ dalje:
         End If
 
         ' Download the file.
-        LocalFilename = ftpLOCAL
-        RemoteFilename = ftpREMOTE
-
-        success = ftp.GetFile(RemoteFilename, LocalFilename)
+        success = ftp.GetFile(ftpREMOTE, ftpLOCAL)
         If (success <> True) Then
             MsgBox(ftp.LastErrorText)
             ftp.Disconnect()
@@ -607,13 +588,13 @@ dalje:
     ''' </summary>
     Private Sub Arrived(ByVal sender As Object, ByVal e As System.Management.EventArrivedEventArgs) Handles m_MediaConnectWatcher.EventArrived
 
-        Dim E1 As ManagementBaseObject = e.NewEvent
-        Dim i As ManagementBaseObject = CType(E1.Item("TargetInstance"), ManagementBaseObject)
-        Dim sPath As String = E1.ClassPath.ClassName
+        Dim newEvent As ManagementBaseObject = e.NewEvent
+        Dim disk As ManagementBaseObject = CType(newEvent.Item("TargetInstance"), ManagementBaseObject)
+        Dim eventClass As String = newEvent.ClassPath.ClassName
 
-        If sPath = "__InstanceCreationEvent" Then
-            If i("InterfaceType") = "USB" Then
-                details = GetDriveLetterFromDisk(i("Name"))
+        If eventClass = "__InstanceCreationEvent" Then
+            If disk("InterfaceType") = "USB" Then
+                details = GetDriveLetterFromDisk(disk("Name"))
                 usbEPG = New System.Threading.Thread(AddressOf PTSafe)
                 usbEPG.Start()
             End If

@@ -271,9 +271,8 @@ Partial Public Class frmMain
         End If
 
         Dim i As Integer = 0
-        Dim namber As Integer ' name 
-        Dim thering As String ' index name
-        Dim munu() As DevComponents.DotNetBar.CheckBoxItem
+        Dim cpu As Integer
+        Dim cpuBoxes() As DevComponents.DotNetBar.CheckBoxItem
 
         ''==========SAVE GRABERS==============================
         For i = 0 To lista.Items.Count - 1
@@ -434,16 +433,14 @@ Partial Public Class frmMain
         My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\autoEPG\KaZeR", "ID", kazer_box.Text)
 
         ''save CPUs
-        munu = New DevComponents.DotNetBar.CheckBoxItem() {CPU_1, CPU_2, CPU_3, CPU_4, CPU_5, CPU_6, CPU_7, CPU_8}
-        ' thering holds the count as text and CInt turns it back into a number. Only eight
-        ' checkboxes exist, so keys run from CPU_0 to at most CPU_7: 4 processors give CPU_0 to
-        ' CPU_3, and 12 give CPU_0 to CPU_7.
-        thering = Environment.ProcessorCount - 1
-        For namber = 0 To Math.Min(CInt(thering), munu.Length - 1)
-            If munu(namber).Checked Then
-                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\autoEPG", "CPU_" & namber, "1")
+        cpuBoxes = New DevComponents.DotNetBar.CheckBoxItem() {CPU_1, CPU_2, CPU_3, CPU_4, CPU_5, CPU_6, CPU_7, CPU_8}
+        ' Only eight checkboxes exist, so keys run from CPU_0 to at most CPU_7: 4 processors give
+        ' CPU_0 to CPU_3, and 12 give CPU_0 to CPU_7.
+        For cpu = 0 To Math.Min(Environment.ProcessorCount - 1, cpuBoxes.Length - 1)
+            If cpuBoxes(cpu).Checked Then
+                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\autoEPG", "CPU_" & cpu, "1")
             Else
-                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\autoEPG", "CPU_" & namber, "0")
+                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\autoEPG", "CPU_" & cpu, "0")
             End If
         Next
 
@@ -459,23 +456,23 @@ Partial Public Class frmMain
         ' A missing confFile value makes the name XMLTV.conf. StreamWriter replaces any existing
         ' file of that name.
         Dim filename As String = Application.StartupPath & "\conf\XMLTV" & confile & ".conf"
-        Dim name88 As Integer
+        Dim index As Integer
         Dim writer As New System.IO.StreamWriter(filename)
 
         ' The preConfig lines go first, unchanged. Each channel follows as "channel=" when checked
         ' and "channel!" when not.
-        For name88 = 0 To preConfig.Items.Count - 1
-            writer.WriteLine(preConfig.Items(name88))
+        For index = 0 To preConfig.Items.Count - 1
+            writer.WriteLine(preConfig.Items(index))
         Next
 
-        For name88 = 0 To config.Items.Count - 1
+        For index = 0 To config.Items.Count - 1
             ' Once reached, this stays in force for the rest of the method. Errors in every later
             ' statement, including the close, the read-back and the registry write, are then
             ' skipped silently. If config is empty it is never reached.
             On Error Resume Next
-            If config.GetItemChecked(name88) = True Then
-                writer.WriteLine("channel=" & config.Items(name88))
-            Else : writer.WriteLine("channel!" & config.Items(name88))
+            If config.GetItemChecked(index) = True Then
+                writer.WriteLine("channel=" & config.Items(index))
+            Else : writer.WriteLine("channel!" & config.Items(index))
             End If
         Next
 

@@ -324,9 +324,6 @@ Partial Public Class frmMain
         If (success = False) Then
             MsgBox(zip.LastErrorText)
         End If
-        On Error GoTo L0
-L0:
-10:
     End Sub
 
     ''' <summary>
@@ -362,28 +359,28 @@ L0:
     ''' and nothing runs.
     ''' </summary>
     Private Sub xmltvMERGE()
-        Dim MCEpath As String
-        MCEpath = ""
+        Dim tvxbPath As String
+        tvxbPath = ""
 
         If My.Computer.FileSystem.FileExists("C:\Program Files\TVxb\bin\tvxb.exe") Then
-            MCEpath = "C:\Program Files\TVxb\bin\tvxb.exe"
+            tvxbPath = "C:\Program Files\TVxb\bin\tvxb.exe"
             My.Computer.FileSystem.CopyFile("C:\ProgramData\TVxb\ini\TVxb.ini", Application.StartupPath & "\conf\tvxb.ini", True)
             Sleep(1000)
             My.Computer.FileSystem.CopyFile(Application.StartupPath & "\conf\tvxb.mxf", "C:\ProgramData\TVxb\ini\TVxb.ini", True)
         ElseIf My.Computer.FileSystem.FileExists("C:\Program Files (x86)\TVxb\bin\tvxb.exe") Then
-            MCEpath = "C:\Program Files (x86)\TVxb\bin\tvxb.exe"
+            tvxbPath = "C:\Program Files (x86)\TVxb\bin\tvxb.exe"
             My.Computer.FileSystem.CopyFile("C:\ProgramData\TVxb\ini\TVxb.ini", Application.StartupPath & "\conf\tvxb.ini", True)
             Sleep(1000)
             My.Computer.FileSystem.CopyFile(Application.StartupPath & "\conf\tvxb.mxf", "C:\ProgramData\TVxb\ini\TVxb.ini", True)
         End If
 
-        If MCEpath = "" Then
+        If tvxbPath = "" Then
 
             Exit Sub
         End If
         m_Process = New Process()
         With m_Process.StartInfo
-            .FileName = MCEpath
+            .FileName = tvxbPath
             .Arguments = "-NoConsole"
             .UseShellExecute = False
             .CreateNoWindow = True
@@ -429,25 +426,25 @@ L0:
         Dim tempDName As String
         Dim tempCid As String
 
-        Dim xmlp As New Chilkat.Xml
-        Dim xmlp2 As New Chilkat.Xml
+        Dim guide As New Chilkat.Xml
+        Dim channels As New Chilkat.Xml
         Dim newNode As Chilkat.Xml
 
 
         Dim xmlReader As System.IO.StreamReader
-        xmlp2.LoadXmlFile(Application.StartupPath & "\EPG\MCE.xml")
-        xmlp2.GetChildWithTag("Channels")
-        Dim z As Long = xmlp2.NumChildren
+        channels.LoadXmlFile(Application.StartupPath & "\EPG\MCE.xml")
+        channels.GetChildWithTag("Channels")
+        Dim channelCount As Long = channels.NumChildren
 
         xmlReader = New System.IO.StreamReader(FName)
         epg = xmlReader.ReadToEnd()
         xmlReader.Close()
 
 
-        For i = 0 To z - 1
+        For i = 0 To channelCount - 1
 
-            xmlp2.GetChild2(i)
-            tempCid = xmlp2.GetAttrValue("cid")
+            channels.GetChild2(i)
+            tempCid = channels.GetAttrValue("cid")
 
             ' The cid is looked for as literal text in the whole file, so this is only a
             ' prefilter. The exact match is made below. The file is loaded and saved only for
@@ -456,45 +453,45 @@ L0:
 
                 ' The file is reloaded for each matching channel. This picks up the changes saved
                 ' at the end of the earlier pass, so additions from several channels accumulate.
-                xmlp.LoadXmlFile(FName)
+                guide.LoadXmlFile(FName)
                 Dim node As Chilkat.Xml
-                node = xmlp.FirstChild
+                node = guide.FirstChild
 
                 Do While node IsNot Nothing
 
                     tempDName = node.GetAttrValue("channel") 'Dname
 
-                    If tempDName = xmlp2.GetAttrValue("cid") Then
+                    If tempDName = channels.GetAttrValue("cid") Then
                         ' An empty CAT adds no category. HD is added only for the exact text
                         ' "True".
-                        If xmlp2.GetAttrValue("CAT") = "" Then
+                        If channels.GetAttrValue("CAT") = "" Then
                         Else
 
                             ' The result is <category lang="en">CAT</category>. For HD it is
                             ' <video><quality>HDTV</quality></video>.
-                            node.NewChild("category", xmlp2.GetAttrValue("CAT").ToString).AddAttribute("lang", "en")
-                            miniGUI.TextBox5.Text = " Channel " & xmlp2.GetAttrValue("name").ToString & " / Show " & node.GetChildContent("title").ToString & " / applied " & xmlp2.GetAttrValue("CAT")
-                            cmdFlow.AppendText(DateTime.Now & " Channel " & xmlp2.GetAttrValue("name").ToString & " / Show " & node.GetChildContent("title").ToString & " / applied " & xmlp2.GetAttrValue("CAT") & vbNewLine)
+                            node.NewChild("category", channels.GetAttrValue("CAT").ToString).AddAttribute("lang", "en")
+                            miniGUI.TextBox5.Text = " Channel " & channels.GetAttrValue("name").ToString & " / Show " & node.GetChildContent("title").ToString & " / applied " & channels.GetAttrValue("CAT")
+                            cmdFlow.AppendText(DateTime.Now & " Channel " & channels.GetAttrValue("name").ToString & " / Show " & node.GetChildContent("title").ToString & " / applied " & channels.GetAttrValue("CAT") & vbNewLine)
                         End If
-                        If xmlp2.GetAttrValue("HD") = "True" Then
+                        If channels.GetAttrValue("HD") = "True" Then
                             newNode = node.NewChild("video", "")
                             newNode.NewChild("quality", "HDTV")
-                            miniGUI.TextBox5.Text = " Channel " & xmlp2.GetAttrValue("name").ToString & " / Show " & node.GetChildContent("title").ToString & " / applied HDTV "
-                            cmdFlow.AppendText(DateTime.Now & " Channel " & xmlp2.GetAttrValue("name").ToString & " / Show " & node.GetChildContent("title").ToString & " / applied HDTV " & vbNewLine)
+                            miniGUI.TextBox5.Text = " Channel " & channels.GetAttrValue("name").ToString & " / Show " & node.GetChildContent("title").ToString & " / applied HDTV "
+                            cmdFlow.AppendText(DateTime.Now & " Channel " & channels.GetAttrValue("name").ToString & " / Show " & node.GetChildContent("title").ToString & " / applied HDTV " & vbNewLine)
                         End If
 
                     End If
-                    xmlp.GetRoot2()
+                    guide.GetRoot2()
                     node = node.NextSibling()
                 Loop
 
-                xmlp.SaveXml(FName)
+                guide.SaveXml(FName)
 
 
             End If
-            ' GetChild2 moves xmlp2 itself, so it must return to the root here. Otherwise the next
+            ' GetChild2 moves channels itself, so it must return to the root here. Otherwise the next
             ' GetChild2(i) would index into the previous channel's children.
-            xmlp2.GetRoot2()
+            channels.GetRoot2()
 
         Next
     End Sub
