@@ -90,26 +90,25 @@ Partial Public Class frmMain
     Private Sub Afinity()
 
         Dim cpu As Integer
-        Dim k As Integer = 0
-        Dim j As Integer = 1
-        Dim z As Integer
+        Dim selected As Integer = 0
+        Dim mask As Integer
 
-        ' Reads CPU_0 through CPU_<ProcessorCount - 1>, the keys SaveMe writes. z is the mask of the
-        ' selected processors; for example, CPU_0 and CPU_2 set gives z = 5 and k = 2.
+        ' Reads CPU_0 through CPU_<ProcessorCount - 1>, the keys SaveMe writes. mask holds the
+        ' selected processors; for example, CPU_0 and CPU_2 set gives mask = 5 and selected = 2.
         For cpu = 0 To Environment.ProcessorCount - 1
             ' A missing value counts as selected, as frmMain_Load shows it. A stored "1" string
             ' compares equal after numeric conversion.
             If My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\autoEPG", "CPU_" & cpu, "1") = 1 Then
-                z = z + (1 << cpu)
-                k = k + 1
+                mask = mask + (1 << cpu)
+                selected = selected + 1
             End If
         Next
 
-        If k = Environment.ProcessorCount Or k = 0 Then
+        If selected = Environment.ProcessorCount Or selected = 0 Then
             Exit Sub
         End If
         ' The program runs on the selected processors, and the grabbers it starts inherit them.
-        Process.GetCurrentProcess().ProcessorAffinity = New IntPtr(z)
+        Process.GetCurrentProcess().ProcessorAffinity = New IntPtr(mask)
     End Sub
 
     Private Sub noGUI()
