@@ -33,7 +33,7 @@ Partial Public Class frmMain
                 sLine = m_Process.StandardOutput.ReadLine()
             Loop
         Catch
-            AddText("process finished at: " & CStr(TimeOfDay))
+            AddText("process finished at: " & TimeOfDay)
             AddText("%")
         End Try
     End Sub

@@ -469,7 +469,7 @@ Partial Public Class frmMain
 
                             ' The result is <category lang="en">CAT</category>. For HD it is
                             ' <video><quality>HDTV</quality></video>.
-                            node.NewChild("category", channels.GetAttrValue("CAT").ToString).AddAttribute("lang", "en")
+                            node.NewChild("category", channels.GetAttrValue("CAT")).AddAttribute("lang", "en")
                             miniGUI.TextBox5.Text = " Channel " & channels.GetAttrValue("name").ToString & " / Show " & node.GetChildContent("title").ToString & " / applied " & channels.GetAttrValue("CAT")
                             cmdFlow.AppendText(DateTime.Now & " Channel " & channels.GetAttrValue("name").ToString & " / Show " & node.GetChildContent("title").ToString & " / applied " & channels.GetAttrValue("CAT") & vbNewLine)
                         End If
