@@ -172,8 +172,8 @@ Partial Public Class frmMain
                     Exit Do
 
                 Else
-                    ' A channel whose id already appears in rows 0 to row is skipped, which keeps
-                    ' ids unique in the grid.
+                    ' A channel whose id already appears in a row up to the current one is skipped,
+                    ' which keeps ids unique in the grid.
                     For i = 0 To row
                         chid = chGridd.Rows(i).Cells(2).Value.ToString
                         If chid = chNode.GetAttrValue("id") Then
